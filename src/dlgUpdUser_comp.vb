@@ -1,0 +1,457 @@
+Imports System.DirectoryServices
+Imports System.Resources
+Public Class dlgUpdUser_comp
+    Private Sub cmdEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnd.Click
+        ' Changes made with 登録 are already committed; Cancel only reports how the dialog was
+        ' closed.
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+    Private Sub subGetData()
+
+
+        Dim objData As DirectoryEntry
+        Dim objData2 As DirectoryEntry
+        Dim objIADsUser As ActiveDs.IADsUser
+        Dim objPwdLastSet As DirectoryServices.PropertyValueCollection
+
+        Dim strAdminName As String
+        Dim strPassword As String
+        Dim strDomainName As String
+        Dim strUserName As String
+
+        ' Me.Tag must hold the ADsPath before the form is shown. This line is outside the Try, so
+        ' a missing Tag fails without the logged message. RefreshCache loads the attributes once
+        ' for the reads below.
+        objData = New DirectoryEntry(Me.Tag.ToString(), pub_strAccount, pub_strPassword)
+        objData.RefreshCache()
+        objIADsUser = objData.NativeObject
+        lblClass.Text = objData.SchemaClassName
+        lblAdsPath.Text = CType(Me.Tag, String)
+
+        ' An unset attribute returns Nothing, which leaves the TextBox empty.
+        txtsn.Text = objData.Properties("sn").Value
+        txtgivenName.Text = objData.Properties("givenName").Value
+
+        txtdisplayName.Text = objData.Properties("displayName").Value
+        txtdescription.Text = objData.Properties("description").Value
+
+
+        txtphysicalDeliveryOfficeName.Text = objData.Properties("physicalDeliveryOfficeName").Value
+        txtmail.Text = objData.Properties("mail").Value
+        txtcompany.Text = objData.Properties("company").Value
+        txtdepartment.Text = objData.Properties("department").Value
+        txttitle.Text = objData.Properties("title").Value
+
+
+        txtuserPrincipalName.Text = objData.Properties("userPrincipalName").Value
+        txtsAMAccountName.Text = objData.Properties("sAMAccountName").Value
+
+        'アカウントの期限
+
+        If objData.InvokeGet("AccountExpirationDate") = "1601/01/01 9:00:00" Then
+            Me.rdoNone.Checked = True
+            rdoLimit.Checked = False
+            dtpLimit.Enabled = False
+            ' Placeholder only, so the picker holds a usable date while disabled.
+            dtpLimit.Value = Today
+        Else
+            rdoNone.Checked = False
+            rdoLimit.Checked = True
+            dtpLimit.Enabled = True
+            dtpLimit.Value = CDate(objData.InvokeGet("AccountExpirationDate"))
+
+        End If
+
+        'ユーザープロファイル
+        txtprofilePath.Text = objData.Properties("profilePath").Value
+        txtscriptPath.Text = objData.Properties("scriptPath").Value
+
+        'cmbhomeDrive
+        cmbhomeDrive.Items.Clear()
+        ' Character codes 68 to 90 give "D:" through "Z:", 23 entries.
+        For i As Integer = 68 To 90
+
+
+            cmbhomeDrive.Items.Add(CStr(Chr(i)) & ":")
+
+        Next
+        ' A missing homeDrive has Value Nothing, which VB compares equal to "". Such accounts are
+        ' shown as a local path.
+        If objData.Properties("homeDrive").Value = "" Then
+
+            txthomeDirectory1.Enabled = True
+
+            cmbhomeDrive.Enabled = False
+
+            txthomeDirectory2.Enabled = False
+
+            rdoLocal.Checked = True
+
+            rdoNetDrive.Checked = False
+
+            txthomeDirectory1.Text = objData.Properties("homeDirectory").Value
+
+
+        Else
+            txthomeDirectory1.Enabled = False
+
+            cmbhomeDrive.Enabled = True
+
+            txthomeDirectory2.Enabled = True
+
+            rdoLocal.Checked = False
+
+            rdoNetDrive.Checked = True
+
+            ' Set as Text, not SelectedItem, so a stored drive outside the list still appears.
+            cmbhomeDrive.Text = objData.Properties("homeDrive").Value
+            txthomeDirectory2.Text = objData.Properties("homeDirectory").Value
+
+        End If
+
+
+
+        objIADsUser = objData.NativeObject
+        objPwdLastSet = objData.Properties("pwdLastSet")
+
+        strAdminName = "administrator"
+        strPassword = "<PASSWORD>"
+        strDomainName = "corp.example"
+        strUserName = "usertest"
+        objData2 = New DirectoryEntry()
+        objData2.Username = strAdminName
+        objData2.Password = strPassword
+        objData2.Path = "WinNT://" & strDomainName.Trim & "/" & _
+        strUserName.Trim & ",user"
+        objIADsUser = objData2.NativeObject
+
+        ' subGetData runs again after each update, so every box is cleared first. Without this, a
+        ' flag that was removed would stay checked.
+        chkPASSWD_NOTREQD.Checked = False
+        chkPASSWD_CANT_CHANGE.Checked = False
+        chkDONT_EXPIRE_PASSWORD.Checked = False
+        chkENCRYPTED_TEXT_PWD_ALLOWED.Checked = False
+        chkACCOUNTDISABLE.Checked = False
+        chkSMARTCARD_REQUIRED.Checked = False
+        chkTRUSTED_FOR_DELEGATION.Checked = False
+        chkNOT_DELEGATED.Checked = False
+        chkUSE_DES_KEY_ONLY.Checked = False
+        chkDONT_REQ_PREAUTH.Checked = False
+        chkLOCKOUT.Checked = False
+
+
+        ' Bits that have no checkbox on this form only raise a message box and are not kept for
+        ' writing back.
+        If (objData.Properties("userAccountControl").Value And &H1) = &H1 Then MsgBox("SCRIPT")
+
+        If (objData.Properties("userAccountControl").Value And &H2) = &H2 Then
+
+            chkACCOUNTDISABLE.Checked = True
+
+        End If
+
+
+        If (objData.Properties("userAccountControl").Value And &H8) = &H8 Then MsgBox("HOMEDIR_REQUIRED")
+
+        ' These three flags are read from UserFlags on objIADsUser through late binding, not from
+        ' userAccountControl on objData.
+        If (CObj(objIADsUser).UserFlags And &H10) = &H10 Then
+
+            Me.chkLOCKOUT.Checked = True
+
+
+        End If
+        If (CObj(objIADsUser).UserFlags And &H20) = &H20 Then
+
+            MsgBox("PASSWD_NOTREQD")
+            chkPASSWD_NOTREQD.Checked = True
+
+        End If
+
+        If (CObj(objIADsUser).UserFlags And &H40) = &H40 Then
+
+            chkPASSWD_CANT_CHANGE.Checked = True
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H80) = &H80 Then
+            chkENCRYPTED_TEXT_PWD_ALLOWED.Checked = True
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H100) = &H100 Then MsgBox("TEMP_DUPLICATE_ACCOUNT")
+        If (objData.Properties("userAccountControl").Value And &H200) = &H200 Then
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H800) = &H800 Then
+
+            MsgBox("INTERDOMAIN_TRUST_ACCOUNT")
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H1000) = &H1000 Then
+
+            MsgBox("WORKSTATION_TRUST_ACCOUNT")
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H2000) = &H2000 Then
+
+            MsgBox("SERVER_TRUST_ACCOUNT")
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H10000) = &H10000 Then
+
+            chkDONT_EXPIRE_PASSWORD.Checked = True
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H20000) = &H20000 Then
+
+            MsgBox("MNS_LOGON_ACCOUNT")
+
+        End If
+
+
+        If (objData.Properties("userAccountControl").Value And &H40000) = &H40000 Then
+
+            chkSMARTCARD_REQUIRED.Checked = True
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H80000) = &H80000 Then
+
+            chkTRUSTED_FOR_DELEGATION.Checked = True
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H100000) = &H100000 Then
+
+            chkNOT_DELEGATED.Checked = True
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H200000) = &H200000 Then
+
+            chkUSE_DES_KEY_ONLY.Checked = True
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H400000) = &H400000 Then
+
+            chkDONT_REQ_PREAUTH.Checked = True
+
+        End If
+
+        If (objData.Properties("userAccountControl").Value And &H800000) = &H800000 Then _
+            MsgBox("PASSWORD_EXPIRED")
+
+        If (objData.Properties("userAccountControl").Value And &H1000000) = &H1000000 _
+         Then MsgBox("TRUSTED_TO_AUTH_FOR_DELEGATION")
+
+
+        Try
+
+            Call AddPathAndProperties2(objData, lvPro, Nothing, lvGroup)
+
+            objData.Dispose()
+
+        Catch exc As Exception
+
+            Dim strProcName As String
+            strProcName = "subGetData"
+
+            MsgBox("{" & strProcName & "}" & exc.Message,  _
+                 MsgBoxStyle.Critical)
+            pub_fncLogOutPut(exc.Message, "{" & strProcName & "}", True)
+
+
+        End Try
+
+    End Sub
+    ''' <summary>
+    ''' Loaded on Shown rather than Load, so the dialog is visible while the directory is queried.
+    ''' </summary>
+    Private Sub dlgUser_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        Call subGetData()
+        Me.tabObj.SelectTab(0)
+    End Sub
+    Private Sub cmdUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdate.Click
+        Dim rtn As MsgBoxResult
+        ' DefaultButton2 makes No the default, so pressing Enter does not commit.
+        rtn = MsgBox("登録してもよろしいですか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2)
+
+        If rtn = MsgBoxResult.Yes Then
+            Dim objDE As DirectoryEntry
+
+            Try
+
+                objDE = New DirectoryEntry(Me.Tag.ToString(), pub_strAccount, pub_strPassword)
+                objDE.RefreshCache()
+                ' Start from &H200 so every option left unchecked is cleared. The value written is
+                ' rebuilt from the checkboxes, not merged with the stored bits. For example,
+                ' disabled plus password-never-expires gives &H200 Or &H2 Or &H10000 = &H10202
+                ' (66050).
+                objDE.Properties("userAccountControl").Value = &H200
+
+                If (objDE.Properties("userAccountControl").Value And &H1) = &H1 Then MsgBox("SCRIPT")
+
+                If chkACCOUNTDISABLE.Checked = True Then
+
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H2
+
+                End If
+
+
+                If (objDE.Properties("userAccountControl").Value And &H8) = &H8 Then MsgBox("HOMEDIR_REQUIRED")
+
+                If chkLOCKOUT.Checked = True Then
+
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H20) = &H20 Then
+
+                    MsgBox("PASSWD_NOTREQD")
+                    chkPASSWD_CANT_CHANGE.Checked = True
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H40) = &H40 Then
+
+
+                    MsgBox("PASSWD_CANT_CHANGE")
+                    chkPASSWD_NOTREQD.Checked = True
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H80) = &H80 Then
+
+
+                    chkENCRYPTED_TEXT_PWD_ALLOWED.Checked = True
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H100) = &H100 Then
+
+                    MsgBox("TEMP_DUPLICATE_ACCOUNT")
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H200) = &H200 Then
+
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H800) = &H800 Then
+
+                    MsgBox("INTERDOMAIN_TRUST_ACCOUNT")
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H1000) = &H1000 Then
+
+                    MsgBox("WORKSTATION_TRUST_ACCOUNT")
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H2000) = &H2000 Then
+
+                    MsgBox("SERVER_TRUST_ACCOUNT")
+
+                End If
+
+                If chkDONT_EXPIRE_PASSWORD.Checked = True Then
+
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10000
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H20000) = &H20000 Then
+
+                    MsgBox("MNS_LOGON_ACCOUNT")
+
+                End If
+
+                If chkSMARTCARD_REQUIRED.Checked = True Then
+
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H40000
+
+                End If
+
+                If chkTRUSTED_FOR_DELEGATION.Checked = True Then
+
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H80000
+
+                End If
+
+                If chkNOT_DELEGATED.Checked = True Then
+
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H100000
+
+                End If
+
+                If chkUSE_DES_KEY_ONLY.Checked = True Then
+
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H200000
+
+                End If
+
+                If chkDONT_REQ_PREAUTH.Checked = True Then
+
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H400000
+
+                End If
+
+                If (objDE.Properties("userAccountControl").Value And &H800000) = &H800000 Then
+
+
+                    MsgBox("PASSWORD_EXPIRED")
+
+                End If
+                If (objDE.Properties("userAccountControl").Value And &H1000000) = &H1000000 Then
+
+
+
+                    MsgBox("TRUSTED_TO_AUTH_FOR_DELEGATION")
+
+
+                End If
+                ' Every commit unlocks the account, whatever chkLOCKOUT shows.
+                objDE.InvokeSet("IsAccountLocked", False)
+                ' In the directory, pwdLastSet -1 stamps the current time. It is staged with the
+                ' other changes so that a single CommitChanges writes them all.
+                objDE.Properties("pwdLastSet").Value = -1
+                objDE.CommitChanges()
+                objDE.Dispose()
+                ' Re-read after the commit so the form shows what the directory actually stored,
+                ' not what was typed.
+                Call subGetData()
+
+                MsgBox("完了しました。", MsgBoxStyle.Information)
+
+            Catch exc As Exception
+
+                Dim strProcName As String
+                strProcName = "cmdUpdate_Click"
+                ' The procedure name is put in front of the message so the log and the dialog show
+                ' where the failure happened.
+                MsgBox("{" & strProcName & "}" & exc.Message, MsgBoxStyle.Critical)
+                pub_fncLogOutPut(exc.Message, "{" & strProcName & "}", True)
+
+            End Try
+
+        Else
+
+            ' Answering No writes nothing.
+            Exit Sub
+
+        End If
+    End Sub
+
+End Class

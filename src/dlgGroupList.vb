@@ -60,7 +60,7 @@ Public Class dlgGroupList
         Dim intCount As Integer = 1
 
         'フィルタ設定（すべてのグループ: objectClass=group）
-        objpDirectorySearcher.Filter = "((objectClass=group))"
+        objpDirectorySearcher.Filter = "(objectClass=group)"
 
         lvGroup.Items.Clear()
 

@@ -4,15 +4,15 @@
 Namespace ActiveDs
 
     Public Interface IADsLargeInteger
-        Property HighPart As Integer
-        Property LowPart As Integer
+        ReadOnly Property HighPart As Integer
+        ReadOnly Property LowPart As Integer
     End Interface
 
     Public Interface IADsUser
     End Interface
 
     Public Interface IADsSecurityDescriptor
-        Property DiscretionaryAcl As Object
+        ReadOnly Property DiscretionaryAcl As Object
     End Interface
 
     Public Interface IADsAccessControlList
@@ -20,7 +20,7 @@ Namespace ActiveDs
     End Interface
 
     Public Interface IADsAccessControlEntry
-        Property Trustee As String
+        ReadOnly Property Trustee As String
         Property AceType As Integer
     End Interface
 

@@ -132,11 +132,8 @@ Module mdlMain
                     Try
 
                         Dim largeInt As ActiveDs.IADsLargeInteger = entry.Properties(name).Item(0)
-                        Dim time As Long = largeInt.HighPart << 0 Or largeInt.LowPart
+                        Dim time As Long = CLng(largeInt.HighPart) << 32 Or (largeInt.LowPart And &HFFFFFFFFL)
                         ' FromFileTimeはUTCの値を引数に持つ
-                        ' 取得した値がファイル負荷一覧のタイムスタンプと
-                        ' 異なるのはタイムゾーンの影響
-                        ' もしくはFSのロケーション情報の不一致？
                         Dim date1 As DateTime = DateTime.FromFileTime(time)
                         vstrValue2 = date1
 

@@ -20,6 +20,7 @@ Public Class MsgBoxAnswerer
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        seen.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse seen.Contains(f) Then Continue For
             seen.Add(f)

@@ -13,7 +13,7 @@ packages=$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')
 cd tests/bin/Debug/net48
 rc=0
 MONO_IOMAP=all mono "$packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" ADTOOL_PRO.Tests.dll \
-  --inprocess --workers=1 --result=TestResult.xml || rc=$?
+  --inprocess --workers=1 --result=TestResult.xml "$@" || rc=$?
 passed=$(grep -o '<test-run [^>]*' TestResult.xml | grep -o ' passed="[0-9]*"' | grep -o '[0-9]*')
 failed=$(grep -o '<test-run [^>]*' TestResult.xml | grep -o ' failed="[0-9]*"' | grep -o '[0-9]*')
 echo "${passed:-0} passed, ${failed:-0} failed"

@@ -148,7 +148,9 @@ Namespace System.DirectoryServices
                     Connection().Add(New LdapEntry(DistinguishedName, attrs))
                     isNew = False
                 Else
-                    Dim mods As LdapModification() = loaded.Changed.Select(Function(v) New LdapModification(LdapModification.REPLACE, ToAttribute(v.PropertyName, v))).ToArray()
+                    ' A cleared attribute is deleted, and left alone when it was never set.
+                    Dim mods As LdapModification() = loaded.Changed.Where(Function(v) v.Count > 0 OrElse v.WasLoaded) _
+                        .Select(Function(v) New LdapModification(If(v.Count > 0, LdapModification.REPLACE, LdapModification.DELETE), ToAttribute(v.PropertyName, v))).ToArray()
                     If mods.Length > 0 Then Connection().Modify(DistinguishedName, mods)
                 End If
             Catch ex As LdapException
@@ -156,6 +158,7 @@ Namespace System.DirectoryServices
             End Try
             For Each values As PropertyValueCollection In loaded.All
                 values.Changed = False
+                values.WasLoaded = values.Count > 0
             Next
         End Sub
 

@@ -43,6 +43,7 @@ Namespace System.DirectoryServices
         Private ReadOnly list As New List(Of Object)
         Friend ReadOnly PropertyName As String
         Friend Changed As Boolean
+        Friend WasLoaded As Boolean
 
         Friend Sub New(ByVal name As String)
             PropertyName = name
@@ -50,6 +51,7 @@ Namespace System.DirectoryServices
 
         Friend Sub Load(ByVal loaded As IEnumerable(Of Object))
             list.AddRange(loaded)
+            WasLoaded = list.Count > 0
         End Sub
 
         ''' <summary>Nothing when empty, the value when one, an Object() when several. Setting

@@ -6,7 +6,7 @@ cd "$(dirname "$0")/.."
 dotnet build tests/ADTOOL_PRO.Tests.vbproj -nologo -v q
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:97
-  pgrep -f "Xvfb $DISPLAY" >/dev/null || { Xvfb $DISPLAY -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
+  pgrep -f "Xvfb $DISPLAY" >/dev/null || { rm -f /tmp/.X97-lock; Xvfb $DISPLAY -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
 fi
 bash stubs/samba-dc.sh
 packages=$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')

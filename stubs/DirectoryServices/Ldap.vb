@@ -21,20 +21,11 @@ Namespace System.DirectoryServices
         ''' <summary>Splits "LDAP://[server[:port]/]DN" into its server (the setting LdapServer,
         ''' localhost by default, when the path names none), port and DN.</summary>
         Public Sub ParsePath(ByVal path As String, ByRef server As String, ByRef port As Integer, ByRef dn As String)
-            Dim rest As String = Regex.Replace(If(path, ""), "^LDAP://", "", RegexOptions.IgnoreCase)
-            Dim slash As Integer = rest.IndexOf("/"c)
-            server = Configuration.ConfigurationManager.AppSettings("LdapServer")
+            Dim m As Match = Regex.Match(If(path, ""), "^(?:LDAP://)?(?:([^/=:]*)(?::(\d+))?/)?(.*)$", RegexOptions.IgnoreCase)
+            server = If(m.Groups(1).Success, m.Groups(1).Value, Configuration.ConfigurationManager.AppSettings("LdapServer"))
             If String.IsNullOrEmpty(server) Then server = "localhost"
-            port = LdapConnection.DEFAULT_PORT
-            dn = rest
-            If slash >= 0 Then
-                server = rest.Substring(0, slash)
-                dn = rest.Substring(slash + 1)
-                If server.Contains(":") Then
-                    port = CInt(server.Substring(server.IndexOf(":"c) + 1))
-                    server = server.Substring(0, server.IndexOf(":"c))
-                End If
-            End If
+            port = If(m.Groups(2).Success, CInt(m.Groups(2).Value), LdapConnection.DEFAULT_PORT)
+            dn = m.Groups(3).Value
         End Sub
 
         ''' <summary>The path's "LDAP://" or "LDAP://server/" part, for building other paths.</summary>

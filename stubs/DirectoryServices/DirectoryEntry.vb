@@ -30,7 +30,6 @@ Namespace System.DirectoryServices
 
         Public Property Username As String
         Public Property Password As String
-        Public Property AuthenticationType As AuthenticationTypes
 
         Public Sub New()
         End Sub
@@ -43,7 +42,6 @@ Namespace System.DirectoryServices
             entryPath = path
             Me.Username = username
             Me.Password = password
-            Me.AuthenticationType = authenticationType
         End Sub
 
         Public Property Path As String
@@ -108,7 +106,7 @@ Namespace System.DirectoryServices
 
         ''' <summary>An entry for another DN on the same server, with the same account.</summary>
         Friend Function Relative(ByVal dn As String, Optional ByVal values As PropertyCollection = Nothing) As DirectoryEntry
-            Dim entry As New DirectoryEntry(PathPrefix(entryPath) & dn, Username, Password, AuthenticationType)
+            Dim entry As New DirectoryEntry(PathPrefix(entryPath) & dn, Username, Password)
             entry.loaded = values
             Return entry
         End Function

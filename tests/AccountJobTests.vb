@@ -10,8 +10,7 @@ Public Class AccountJobTests
     Private Shared ReadOnly ChangePassword As New Guid("ab721a53-1e2f-11d0-9819-00aa0040529b")
 
     Private Function NewUser(ByVal name As String) As String
-        Dim dn As String = Create(TestOu, "CN=" & name, "user", "sAMAccountName", TestOuName & name)
-        Return dn
+        Return Create(TestOu, "CN=" & name, "user", "sAMAccountName", TestOuName & name)
     End Function
 
     Private Function AddUser(ByVal name As String, ByVal check As Action(Of dlgAddUser)) As MsgBoxAnswerer
@@ -69,7 +68,7 @@ Public Class AccountJobTests
                       End Sub)
         Dim made = Read("CN=u8," & TestOu)
         Assert.That(made.Properties("userAccountControl").Value And &H10202, [Is].EqualTo(&H202))
-        Assert.That(TestDirectorySearch(made, "pwdLastSet"), [Is].EqualTo(0L))
+        Assert.That(GetInt64(made, "pwdLastSet"), [Is].EqualTo(0L))
     End Sub
 
     <Test>
@@ -90,10 +89,6 @@ Public Class AccountJobTests
             Assert.That(answerer.Messages.Single(), Does.StartWith("[パスワードを無期限にする]が指定されました。"))
         End Using
     End Sub
-
-    Private Shared Function TestDirectorySearch(ByVal entry As DirectoryEntry, ByVal attr As String) As Object
-        Return New DirectorySearcher(entry, "(objectClass=*)", {attr}, SearchScope.Base).FindOne().Properties(attr)(0)
-    End Function
 
     ''' <summary>Picks the rows with the given DNs in dlgMemberList or dlgGroupList.</summary>
     Private Shared Sub Pick(ByVal picker As Form, ByVal ParamArray dns() As String)
@@ -164,7 +159,7 @@ Public Class AccountJobTests
             Assert.That(edited.Properties("homeDrive").Value, [Is].EqualTo("H:"))
             Assert.That(edited.Properties("homeDirectory").Value, [Is].EqualTo("\\srv\home\u"))
             Assert.That(edited.Properties("memberOf").Value, [Is].EqualTo(p))
-            Assert.That(TestDirectorySearch(edited, "accountExpires"), [Is].EqualTo(#4/1/2027#.ToFileTime()))
+            Assert.That(GetInt64(edited, "accountExpires"), [Is].EqualTo(#4/1/2027#.ToFileTime()))
 
             dialog.rdoNone.Checked = True
             dialog.rdoLocalDrive.Checked = True
@@ -213,7 +208,7 @@ Public Class AccountJobTests
         Dim list As New ListView
         AddPathAndProperties2(Read(u), list)
         Dim shown As String = list.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "pwdLastSet").SubItems(2).Text
-        Assert.That(shown, [Is].EqualTo(CStr(DateTime.FromFileTime(TestDirectorySearch(Read(u), "pwdLastSet")))))
+        Assert.That(shown, [Is].EqualTo(CStr(DateTime.FromFileTime(GetInt64(Read(u), "pwdLastSet")))))
         Assert.That(CDate(shown), [Is].EqualTo(Now).Within(10).Minutes)
     End Sub
 

@@ -166,6 +166,7 @@ Public Class AccountJobTests
             dialog.txthomeDirectory1.Text = ""
             dialog.cmdUpdate.PerformClick()
             Assert.That(dialog.rdoNone.Checked, [Is].True)
+            Assert.That(GetInt64(Read(u), "accountExpires"), [Is].EqualTo(0L))
             Assert.That(Read(u).Properties("homeDrive").Count, [Is].EqualTo(0))
         End Using
     End Sub

@@ -115,10 +115,10 @@ Public Class dlgUpdUser_comp
         objIADsUser = objData.NativeObject
         objPwdLastSet = objData.Properties("pwdLastSet")
 
-        strAdminName = "administrator"
-        strPassword = "<PASSWORD>"
-        strDomainName = "corp.example"
-        strUserName = "usertest"
+        strAdminName = pub_strAccount
+        strPassword = pub_strPassword
+        strDomainName = pub_strRootDomainPath
+        strUserName = CStr(objData.Properties("sAMAccountName").Value)
         objData2 = New DirectoryEntry()
         objData2.Username = strAdminName
         objData2.Password = strPassword

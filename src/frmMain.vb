@@ -205,7 +205,8 @@ Public Class frmMain
         strPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\data.ini"
         PutIni("DATA", "DOMAIN", txtDomain.Text, strPath)
         PutIni("DATA", "ACCOUNT", txtAccount.Text, strPath)
-        PutIni("DATA", "PASSWORD", txtPassword.Text, strPath)
+        ' The password is kept protected for this Windows user (DPAPI), not as clear text.
+        PutIni("DATA", "PASSWORD", Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(txtPassword.Text), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser)), strPath)
 
         objTN = New TreeNode
         tvObj.Nodes.Clear()
@@ -436,7 +437,12 @@ Public Class frmMain
 
         txtDomain.Text = GetIni("DATA", "DOMAIN", "", strPath)
         txtAccount.Text = GetIni("DATA", "ACCOUNT", "", strPath)
-        txtPassword.Text = GetIni("DATA", "PASSWORD", "", strPath)
+        Try
+            txtPassword.Text = System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(GetIni("DATA", "PASSWORD", "", strPath)), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            ' No password kept yet, or one that this user cannot unprotect: the box is emptied.
+            txtPassword.Text = ""
+        End Try
         pub_strUser_id = GetIni("DATA", "USER_ID", "", strPath)
         pub_strKey = GetIni("DATA", "KEY", "", strPath)
 

@@ -84,7 +84,7 @@ Module mdlMain
 
     Public Function GetIni(ByVal ApName As String, ByVal KeyName As String, ByVal Defaults As String, ByVal Filename As String) As String
         Dim strValue As String
-        Dim strBuffer As String = Space(255)
+        Dim strBuffer As String = Space(1024)
 
         GetPrivateProfileString(ApName, KeyName, Defaults, strBuffer, Len(strBuffer), Filename)
         strValue = Left(strBuffer, InStr(strBuffer, vbNullChar) - 1)

@@ -17,7 +17,7 @@ Public Class DirectoryJobTests
             Assert.That(users.SubItems(1).Text, [Is].EqualTo("container"))
             Assert.That(users.SubItems(3).Text, [Is].EqualTo("CN=Users," & RootDn))
             Assert.That(main.txtDomain.Enabled Or main.txtAccount.Enabled Or main.txtPassword.Enabled Or main.cmdConect.Enabled, [Is].False)
-            Assert.That(GetIni("DATA", "PASSWORD", "", exeDir & "\data.ini"), [Is].EqualTo(Password))
+            Assert.That(GetIni("DATA", "PASSWORD", "", exeDir & "\data.ini"), [Is].Not.Empty.And.Not.Contain(Password))
         End Using
     End Sub
 

@@ -3,19 +3,16 @@ Imports ADTOOL_PRO
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartTests
 
-    Private ReadOnly iniPath As String = IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location) & "\data.ini"
 
     <Test>
-    Public Sub J1_LoadReadsTheValuesPutIniWrote()
-        PutIni("DATA", "DOMAIN", "localdomain.com", iniPath)
-        PutIni("DATA", "ACCOUNT", "administrator@localdomain.com", iniPath)
-        PutIni("DATA", "PASSWORD", "secret", iniPath)
+    Public Sub J1_LoadReadsTheValuesConnectWrote()
+        ConnectedMain().Dispose()
 
         Using main As New frmMain
             main.Show()
-            Assert.That(main.txtDomain.Text, [Is].EqualTo("localdomain.com"))
-            Assert.That(main.txtAccount.Text, [Is].EqualTo("administrator@localdomain.com"))
-            Assert.That(main.txtPassword.Text, [Is].EqualTo("secret"))
+            Assert.That(main.txtDomain.Text, [Is].EqualTo(Domain))
+            Assert.That(main.txtAccount.Text, [Is].EqualTo(Account))
+            Assert.That(main.txtPassword.Text, [Is].EqualTo(Password))
             Assert.That(main.Text, Does.StartWith("ActiveDirectory管理 "))
         End Using
     End Sub

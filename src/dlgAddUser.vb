@@ -133,10 +133,11 @@ Public Class dlgAddUser
                 dacl = sd.DiscretionaryAcl
                 Dim ace As ActiveDs.IADsAccessControlEntry
 
-                ' The Everyone and SELF entries are switched from allowed object ACEs (5) to
-                ' denied object ACEs (6), because the directory enforces the can't-change rule
-                ' through the DACL.
+                ' The Everyone and SELF entries for the change-password right are switched from
+                ' allowed object ACEs (5) to denied object ACEs (6), because the directory enforces
+                ' the can't-change rule through the DACL.
                 For Each ace In dacl
+                    If UCase(ace.ObjectType) <> CHANGE_PASSWORD_GUID Then Continue For
                     If ace.Trustee = "Everyone" Then
                         If blnCan Then '//ユーザーはパスワードを変更できない
                             ace.AceType = 6

@@ -136,6 +136,7 @@ Public Class frmMain
         acl = DirectCast(securityDescriptor.DiscretionaryAcl, IADsAccessControlList)
 
         For Each ace In acl
+            If UCase(ace.ObjectType) <> CHANGE_PASSWORD_GUID Then Continue For
             'Everyone に関わる拒否アクセス許可制御エントリ(ACE) を書き換え
             If ace.Trustee = "Everyone" Then
                 If bUserMustChangePwdAtNextLogon Then

@@ -57,6 +57,9 @@ Module mdlMain
     Public Const PASSWORD_EXPIRED As Integer = &H800000 '&H800000
     Public Const TRUSTED_TO_AUTH_FOR_DELEGATION As Integer = &H1000000 '&H1000000
 
+    'パスワードの変更(拡張権利)
+    Public Const CHANGE_PASSWORD_GUID As String = "{AB721A53-1E2F-11D0-9819-00AA0040529B}"
+
     'ini
     Public Declare Function WritePrivateProfileString Lib "KERNEL32.DLL" Alias "WritePrivateProfileStringA" _
        (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer

@@ -58,6 +58,8 @@ Public Class AccountJobTests
         For Each trustee As String In {"S-1-1-0", "S-1-5-10"}
             Assert.That(changeAces.Where(Function(a) a.SecurityIdentifier.Value = trustee).Select(Function(a) a.AceType), [Is].EqualTo({AceType.AccessDeniedObject}), trustee)
         Next
+        Dim otherAces = sd.DiscretionaryAcl.OfType(Of QualifiedAce).Where(Function(a) {"S-1-1-0", "S-1-5-10"}.Contains(a.SecurityIdentifier.Value) AndAlso Not changeAces.Contains(TryCast(a, ObjectAce))).ToList()
+        Assert.That(otherAces.Select(Function(a) a.AceQualifier), [Is].Not.Empty.And.All.EqualTo(AceQualifier.AccessAllowed))
     End Sub
 
     <Test>

@@ -21,6 +21,7 @@ Namespace ActiveDs
 
     Public Interface IADsAccessControlEntry
         ReadOnly Property Trustee As String
+        ReadOnly Property ObjectType As String
         Property AceType As Integer
     End Interface
 

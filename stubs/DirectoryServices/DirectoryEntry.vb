@@ -328,6 +328,15 @@ Namespace System.DirectoryServices
             End Get
         End Property
 
+        ''' <summary>The object ACE's GUID in braces, or "" when it has none.</summary>
+        Public ReadOnly Property ObjectType As String Implements ActiveDs.IADsAccessControlEntry.ObjectType
+            Get
+                Dim ace As ObjectAce = TryCast(acl(index), ObjectAce)
+                If ace Is Nothing OrElse (ace.ObjectAceFlags And ObjectAceFlags.ObjectAceTypePresent) = 0 Then Return ""
+                Return ace.ObjectAceType.ToString("B").ToUpperInvariant()
+            End Get
+        End Property
+
         ''' <summary>0 or 5 allows, 1 or 6 denies; setting it turns the ACE into that kind.</summary>
         Public Property AceType As Integer Implements ActiveDs.IADsAccessControlEntry.AceType
             Get

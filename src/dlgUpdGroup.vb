@@ -132,6 +132,7 @@ Public Class dlgUpdGroup
             Dim _member As String
             '既存メンバをRemove
             For Each _member In objInfo.Properties("member")
+                If lvMember.FindItemWithText(_member, True, 0, False) IsNot Nothing Then Continue For
                 objInfo.Invoke("Remove", New Object() {"LDAP://" & _member})
             Next
             '新規メンバをAdd
@@ -140,6 +141,7 @@ Public Class dlgUpdGroup
                 j = pubitem.SubItems(1).Text
                 k = pubitem.SubItems(2).Text
                 l = pubitem.SubItems(3).Text
+                If objInfo.Properties("member").Contains(l) Then Continue For
                 objInfo.Invoke("Add", New Object() {"LDAP://" & l})
             Next
 
@@ -157,11 +159,13 @@ Public Class dlgUpdGroup
             Dim _member_Of As String
             '既存グループユーザからObjectをRemove
             For Each _member_Of In objInfo.Properties("memberOf")
+                If lvGroup.FindItemWithText(_member_Of, True, 0, False) IsNot Nothing Then Continue For
                 Dim objAdd As New DirectoryServices.DirectoryEntry("LDAP://" & _member_Of, pub_strAccount, pub_strPassword)
                 objAdd.RefreshCache()
                 objAdd.Properties("member").Remove(objInfo.Properties("distinguishedName").Value)
-                ' Each parent group is committed here on its own, before this group's changes at
-                ' the end. These commits are not undone if a later step throws.
+                ' Each parent group that is no longer listed is committed here on its own, before
+                ' this group's changes at the end. These commits are not undone if a later step
+                ' throws.
                 objAdd.CommitChanges()
                 objAdd.Dispose()
             Next
@@ -171,6 +175,7 @@ Public Class dlgUpdGroup
                 j = pubitemGroup.SubItems(1).Text
                 k = pubitemGroup.SubItems(2).Text
                 l = pubitemGroup.SubItems(3).Text
+                If objInfo.Properties("memberOf").Contains(l) Then Continue For
                 objGroup = New DirectoryServices.DirectoryEntry("LDAP://" & l, pub_strAccount, pub_strPassword)
                 objGroup.RefreshCache()
                 objGroup.Properties("member").Add(objInfo.Properties("distinguishedName").Value)

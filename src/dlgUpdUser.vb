@@ -271,10 +271,11 @@ Public Class dlgUpdUser
 
             'グループからユーザーを削除
             Dim strGROUP As String
-            ' Removes the user from every group it currently belongs to, then the next loop adds
-            ' back each group in the list. Each group is committed on its own, so an exception in
-            ' the add loop leaves the user out of groups already removed.
+            ' Removes the user from each group it belongs to that is no longer listed, then the
+            ' next loop adds it to each listed group it is not yet in. Groups kept in the list are
+            ' not touched, so an exception in the add loop leaves their memberships in place.
             For Each strGROUP In oDe.Properties("memberOf")
+                If lvGroup.FindItemWithText(strGROUP, True, 0, False) IsNot Nothing Then Continue For
                 deTDAL = New DirectoryEntry("LDAP://" & strGROUP, pub_strAccount, pub_strPassword)
                 deTDAL.RefreshCache()
                 deTDAL.Properties("member").Remove(oDe.Properties("distinguishedName").Value)
@@ -288,6 +289,7 @@ Public Class dlgUpdUser
                 strClass = lvi1.SubItems(1).Text
                 strName = lvi1.SubItems(2).Text
                 strAdsPath = lvi1.SubItems(3).Text
+                If oDe.Properties("memberOf").Contains(strAdsPath) Then Continue For
 
                 deTDAL = New DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
                 deTDAL.RefreshCache()

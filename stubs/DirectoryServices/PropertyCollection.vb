@@ -91,6 +91,10 @@ Namespace System.DirectoryServices
             Return list.Count - 1
         End Function
 
+        Public Function Contains(ByVal value As Object) As Boolean
+            Return list.Contains(value)
+        End Function
+
         Public Sub Remove(ByVal value As Object)
             list.Remove(value)
             Changed = True

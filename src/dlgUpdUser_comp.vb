@@ -312,28 +312,28 @@ Public Class dlgUpdUser_comp
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H20) = &H20 Then
+                If chkPASSWD_NOTREQD.Checked = True Then
 
                     MsgBox("PASSWD_NOTREQD")
-                    chkPASSWD_CANT_CHANGE.Checked = True
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10
+                    chkPASSWD_NOTREQD.Checked = True
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H20
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H40) = &H40 Then
+                If chkPASSWD_CANT_CHANGE.Checked = True Then
 
 
                     MsgBox("PASSWD_CANT_CHANGE")
-                    chkPASSWD_NOTREQD.Checked = True
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10
+                    chkPASSWD_CANT_CHANGE.Checked = True
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H40
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H80) = &H80 Then
+                If chkENCRYPTED_TEXT_PWD_ALLOWED.Checked = True Then
 
 
                     chkENCRYPTED_TEXT_PWD_ALLOWED.Checked = True
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H80
 
                 End If
 

@@ -39,9 +39,9 @@ Public Class dlgUpdUser
             txtuserPrincipalName.Text = CStr(oDe.Properties("userPrincipalName").Value)
             txtsAMAccountName.Text = CStr(oDe.Properties("sAMAccountName").Value)
 
-            ' These two values both count as "no expiry". The match depends on how the returned
-            ' date and these literals convert under the current culture and time zone.
-            If oDe.InvokeGet("AccountExpirationDate") = "1601/01/01 9:00:00" Or oDe.InvokeGet("AccountExpirationDate") = "1970/01/01 0:00:00" Then
+            ' These two values both count as "no expiry": FILETIME 0 in local time, and the date
+            ' that ADSI returns for an account that never expires.
+            If oDe.InvokeGet("AccountExpirationDate") = DateTime.FromFileTime(0) Or oDe.InvokeGet("AccountExpirationDate") = #1/1/1970# Then
                 Me.rdoNone.Checked = True
                 Me.rdoLimit.Checked = False
                 Me.dtpLimit.Enabled = False
@@ -219,9 +219,9 @@ Public Class dlgUpdUser
                 ' day.
                 oDe.Properties("accountExpires").Value = Convert.ToInt64(Me.dtpLimit.Value.AddDays(1).ToFileTime).ToString
             Else
-                ' Writes the same literal that the load step treats as "none", so the dialog shows
+                ' Writes FILETIME 0, which the load step treats as "none", so the dialog shows
                 ' "none" again after a save.
-                Call oDe.InvokeSet("AccountExpirationDate", CDate("1601/01/01 9:00:00"))
+                Call oDe.InvokeSet("AccountExpirationDate", DateTime.FromFileTime(0))
             End If
 
             If txtprofilePath.Text = "" Then

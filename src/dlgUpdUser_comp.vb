@@ -49,7 +49,7 @@ Public Class dlgUpdUser_comp
 
         'アカウントの期限
 
-        If objData.InvokeGet("AccountExpirationDate") = "1601/01/01 9:00:00" Then
+        If objData.InvokeGet("AccountExpirationDate") = DateTime.FromFileTime(0) Or objData.InvokeGet("AccountExpirationDate") = #1/1/1970# Then
             Me.rdoNone.Checked = True
             rdoLimit.Checked = False
             dtpLimit.Enabled = False

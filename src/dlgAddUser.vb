@@ -66,6 +66,7 @@ Public Class dlgAddUser
 
         Dim obj1 As DirectoryEntry
         Dim obj2 As DirectoryEntry
+        Dim blnCreated As Boolean = False
 
 
         Try
@@ -99,6 +100,7 @@ Public Class dlgAddUser
             ' The user must exist in the directory before setPassword can be invoked, so this
             ' first commit cannot move below the password step.
             obj2.CommitChanges()
+            blnCreated = True
 
             obj2.Invoke("setPassword", New Object() {Me.txtPass.Text})
 
@@ -173,8 +175,9 @@ Public Class dlgAddUser
             Me.Close()
 
         Catch ex As Exception
-            ' An error after the first CommitChanges leaves the user already created, and the
-            ' dialog stays open.
+            ' A user that the first CommitChanges created is deleted again, so a retry from the
+            ' dialog, which stays open, can create it.
+            If blnCreated Then obj2.DeleteTree()
             fncName = "cmdUpdate_Click"
             MsgBox("{" & fncName & "}" & ex.Message, MsgBoxStyle.Critical)
             pub_fncLogOutPut(ex.Message, "{" & fncName & "}", True)

@@ -81,6 +81,16 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
+    Public Sub J9_PasswordRefusedByThePolicyLeavesNoUser()
+        Dim answerer = AddUser("u6", Sub(d)
+                                         d.txtPass.Text = "abc"
+                                         d.txtPassConf.Text = "abc"
+                                     End Sub)
+        Assert.That(answerer.Messages.Last(), Does.StartWith("{cmdUpdate_Click}"))
+        Assert.That(Exists("CN=u6," & TestOu), [Is].False)
+    End Sub
+
+    <Test>
     Public Sub J9_MustChangeCannotBeCheckedWithNeverExpires()
         Using answerer As New MsgBoxAnswerer, dialog As New dlgAddUser
             dialog.Tag = "LDAP://" & TestOu
@@ -171,6 +181,31 @@ Public Class AccountJobTests
             Assert.That(GetInt64(Read(u), "accountExpires"), [Is].EqualTo(0L))
             Assert.That(Read(u).Properties("homeDrive").Count, [Is].EqualTo(0))
         End Using
+    End Sub
+
+    <Test>
+    Public Sub J12_NoExpiryIsReadAndWrittenOutsideJapanStandardTime()
+        Dim u As String = NewUser("u")
+        Dim expiry = Read(u)
+        expiry.Properties("accountExpires").Value = "0"
+        expiry.CommitChanges()
+        Dim zone As String = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", "UTC")
+        TimeZoneInfo.ClearCachedData()
+        Try
+            Using answerer As New MsgBoxAnswerer, dialog As New dlgUpdUser
+                dialog.Tag = "LDAP://" & u
+                ShowAndWait(dialog)
+                Assert.That(dialog.rdoNone.Checked, [Is].True)
+                dialog.txtcompany.Text = "ACME"
+                dialog.cmdUpdate.PerformClick()
+                Assert.That(answerer.Messages, [Is].EqualTo({"更新してもよろしいですか？", "「u」を更新しました。"}))
+            End Using
+            Assert.That(GetInt64(Read(u), "accountExpires"), [Is].EqualTo(0L))
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zone)
+            TimeZoneInfo.ClearCachedData()
+        End Try
     End Sub
 
     <Test>

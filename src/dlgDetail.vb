@@ -11,13 +11,13 @@ Public Class dlgDetail
         'LDAPに接続
         oEntry = New DirectoryEntry(Me.Tag.ToString(), pub_strAccount, pub_strPassword)
 
-        Me.lblClass.Text = oEntry.SchemaClassName
-        Me.TextBox1.Text = oEntry.SchemaClassName & " " & oEntry.Name
-        Me.lblAdsPath.Text = Me.Tag
-
         Try
-            ' Only errors while filling the lists are caught; they are shown and logged, and the
-            ' dialog stays open.
+            ' Errors while reading the entry or filling the lists are caught; they are shown and
+            ' logged, and the dialog stays open.
+            Me.lblClass.Text = oEntry.SchemaClassName
+            Me.TextBox1.Text = oEntry.SchemaClassName & " " & oEntry.Name
+            Me.lblAdsPath.Text = Me.Tag
+
             Call AddPathAndProperties2(oEntry, Me.lvPro, Me.lvMember, Me.lvGroup)
         Catch ex As Exception
             Dim strRoutine As String

@@ -287,9 +287,9 @@ Public Class frmMain
 
         deObj = New DirectoryEntry(strAdsPath, pub_strAccount, pub_strPassword)
 
-        deObj.RefreshCache()
-
         Try
+            deObj.RefreshCache()
+
             strClassName = deObj.SchemaClassName
             deObj.Dispose()
         Catch ex As Exception

@@ -69,6 +69,15 @@ Public Class DirectoryJobTests
         End Using
     End Sub
 
+    <Test>
+    Public Sub J5_DetailOfAnObjectThatIsGoneShowsTheError()
+        Using answerer As New MsgBoxAnswerer, dialog As New dlgDetail
+            dialog.Tag = "LDAP://CN=gone," & TestOu
+            ShowAndWait(dialog)
+            Assert.That(answerer.Messages.Single(), Does.StartWith("{dlgDetail_Shown}"))
+        End Using
+    End Sub
+
     <TestCase(True, "ALL")>
     <TestCase(False, "group")>
     Public Sub J6_ExportWritesALineForEachObjectOfTheChosenClasses(ByVal all As Boolean, ByVal wanted As String)
@@ -139,12 +148,20 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J7_AddOuIsRefusedUnderAContainer()
+    Public Sub J7_AddOuIsRefusedUnderAContainerOrAnObjectThatIsGone()
+        Dim gone As String = Create(TestOu, "OU=gone", "organizationalUnit")
         Using answerer As New MsgBoxAnswerer, main As frmMain = ConnectedMain()
             main.tvObj.SelectedNode = NodeNamed(main.tvObj.Nodes(0).Nodes, "Computers")
             OpenMenuOn(main, main.tvObj)
             main.tsmAddOu.PerformClick()
             Assert.That(answerer.Messages, [Is].EqualTo({"このオブジェクトにはOUは作成できません。"}))
+            main.tvObj.SelectedNode = NodeNamed(main.tvObj.Nodes(0).Nodes, TestOuName)
+            main.tvObj.SelectedNode = NodeNamed(main.tvObj.SelectedNode.Nodes, "gone")
+            Read(gone).DeleteTree()
+            OpenMenuOn(main, main.tvObj)
+            main.tsmAddOu.PerformClick()
+            Assert.That(answerer.Messages(1), Does.StartWith("{fncGetClassName}"))
+            Assert.That(answerer.Messages.Last(), [Is].EqualTo("このオブジェクトにはOUは作成できません。"))
             Assert.That(answerer.Dialogs, [Is].Empty)
         End Using
     End Sub

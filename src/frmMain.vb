@@ -24,6 +24,7 @@ Public Class frmMain
 
         mySearcher.PropertiesToLoad.Add("cn")
         mySearcher.PropertiesToLoad.Add("title")
+        mySearcher.PropertiesToLoad.Add("name")
         result = mySearcher.FindAll
 
         For Each searchObj As SearchResult In result

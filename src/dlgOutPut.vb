@@ -42,7 +42,12 @@ Public Class dlgOutPut
             ' False overwrites any existing file. Encoding.Default writes in the system ANSI code
             ' page, not UTF-8.
             srSV = New System.IO.StreamWriter(ofdSV.FileName, False, System.Text.Encoding.Default)
-            pub_fncAdSerch(strAdsPath, tvObj, objSelNode, objSelNode.Text, lvObj, srSV, ofdSV.FileName, False, False, 0, strFormat, chkSub.Checked)
+            ' pub_fncAdSerch shows and logs its own error and returns False; the file is closed
+            ' either way, and no success is reported.
+            If Not pub_fncAdSerch(strAdsPath, tvObj, objSelNode, objSelNode.Text, lvObj, srSV, ofdSV.FileName, False, False, 0, strFormat, chkSub.Checked) Then
+                srSV.Close()
+                Exit Sub
+            End If
             srSV.Close()
             strLogMessage = "「" & objSelNode.Text & "」以下のオブジェクトを一覧出力しました。"
 

@@ -114,6 +114,20 @@ Public Class DirectoryJobTests
         IO.File.Delete(file)
     End Sub
 
+    <Test>
+    Public Sub J6_ExportOfAnObjectThatIsGoneShowsOnlyTheError()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), TestOuName & ".csv")
+        Using answerer As New MsgBoxAnswerer, export As New dlgOutPut
+            answerer.OnDialog = Sub(f) ChooseFile(f, file)
+            export.Tag = "OU=gone," & TestOu
+            export.objSelNode = New TreeNode("gone")
+            ShowAndWait(export)
+            export.cmdUpdate.PerformClick()
+            Assert.That(answerer.Messages.Single(), Does.StartWith("{pub_fncAdSerch}"))
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
     ''' <summary>Types the file name into the save dialog and presses its save button.</summary>
     Private Shared Sub ChooseFile(ByVal dialog As Form, ByVal file As String)
         Dim controls As New List(Of Control)

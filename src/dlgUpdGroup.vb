@@ -54,6 +54,7 @@ Public Class dlgUpdGroup
             objEx = ex
             MsgBox("{" & subName & "}" & objEx.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly)
             pub_fncLogOutPut(objEx.Message, "{" & subName & "}", True)
+            objInfo.Dispose()
             Exit Sub
         End Try
         'リソースの解放

@@ -88,6 +88,7 @@ Public Class dlgUpdOu
             Dim strThisName As String = "subGetData"
             MsgBox("{" & strThisName & "}" & ex.Message, MsgBoxStyle.Critical)
             pub_fncLogOutPut(ex.Message, "{" & strThisName & "}", True)
+            oMyEntry.Dispose()
             Exit Sub
         End Try
         oMyEntry.Dispose()

@@ -564,6 +564,7 @@ Public Class frmMain
             MsgBox("{" & [Module] & "}" & ex.Message, MsgBoxStyle.Critical)
             pub_fncLogOutPut(ex.Message, "{" & [Module] & "}", True)
         End Try
+        deTarget.Dispose()
 
 
     End Sub
@@ -729,6 +730,7 @@ Public Class frmMain
                     Try
                         deTarget.DeleteTree()
                         deTarget.CommitChanges()
+                        deTarget.Dispose()
 
                     Catch ex As Exception
                         Dim [Module] As String = "tsmDelete_Click"

@@ -356,6 +356,7 @@ Module mdlMain
         vntCnt = 1
         Try
             For Each child In parent.Children
+                blnChk = True
 
                 If blnOuOnly = True Then
                     If Not child.SchemaClassName = IADS_CLASS_OU Then

@@ -81,23 +81,23 @@ Public Class dlgAddGroup
 
             ''グループの範囲
             If rdbDomainLocal.Checked = True Then
-                GroupFlg = GroupFlg Or 4 'ドメインローカル
+                GroupFlg = GroupFlg Or ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_DOMAIN_LOCAL_GROUP 'ドメインローカル
             End If
 
             If rdbGlocal.Checked = True Then
-                GroupFlg = GroupFlg Or 2 'グローバル
+                GroupFlg = GroupFlg Or ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_GLOBAL_GROUP 'グローバル
             End If
 
             If rdbUniversal.Checked = True Then
-                GroupFlg = GroupFlg Or 8 'ユニバーサル
+                GroupFlg = GroupFlg Or ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_UNIVERSAL_GROUP 'ユニバーサル
             End If
 
             ''グループの種類
             If rdbSecurity.Checked = True Then
-                ' The literal is the Integer -2147483648, so GroupFlg stays a signed 32-bit value
-                ' as groupType expects. For example, global plus security gives 2 Or &H80000000 =
-                ' -2147483646.
-                GroupFlg = GroupFlg Or &H80000000 ''セキュリティ
+                ' The security flag is the Integer -2147483648 (&H80000000), so GroupFlg stays a
+                ' signed 32-bit value as groupType expects. For example, global plus security gives
+                ' 2 Or &H80000000 = -2147483646.
+                GroupFlg = GroupFlg Or ActiveDs.ADS_GROUP_TYPE_ENUM.ADS_GROUP_TYPE_SECURITY_ENABLED ''セキュリティ
             End If
 
             ' If no scope and not security is checked, groupType is not written at all.

@@ -143,111 +143,111 @@ Public Class dlgUpdUser_comp
 
         ' Bits that have no checkbox on this form only raise a message box and are not kept for
         ' writing back.
-        If (objData.Properties("userAccountControl").Value And &H1) = &H1 Then MsgBox("SCRIPT")
+        If (objData.Properties("userAccountControl").Value And SCRIPT) = SCRIPT Then MsgBox("SCRIPT")
 
-        If (objData.Properties("userAccountControl").Value And &H2) = &H2 Then
+        If (objData.Properties("userAccountControl").Value And ACCOUNTDISABLE) = ACCOUNTDISABLE Then
 
             chkACCOUNTDISABLE.Checked = True
 
         End If
 
 
-        If (objData.Properties("userAccountControl").Value And &H8) = &H8 Then MsgBox("HOMEDIR_REQUIRED")
+        If (objData.Properties("userAccountControl").Value And HOMEDIR_REQUIRED) = HOMEDIR_REQUIRED Then MsgBox("HOMEDIR_REQUIRED")
 
         ' These three flags are read from UserFlags on objIADsUser through late binding, not from
         ' userAccountControl on objData.
-        If (CObj(objIADsUser).UserFlags And &H10) = &H10 Then
+        If (CObj(objIADsUser).UserFlags And LOCKOUT) = LOCKOUT Then
 
             Me.chkLOCKOUT.Checked = True
 
 
         End If
-        If (CObj(objIADsUser).UserFlags And &H20) = &H20 Then
+        If (CObj(objIADsUser).UserFlags And PASSWD_NOTREQD) = PASSWD_NOTREQD Then
 
             MsgBox("PASSWD_NOTREQD")
             chkPASSWD_NOTREQD.Checked = True
 
         End If
 
-        If (CObj(objIADsUser).UserFlags And &H40) = &H40 Then
+        If (CObj(objIADsUser).UserFlags And PASSWD_CANT_CHANGE) = PASSWD_CANT_CHANGE Then
 
             chkPASSWD_CANT_CHANGE.Checked = True
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H80) = &H80 Then
+        If (objData.Properties("userAccountControl").Value And ENCRYPTED_TEXT_PWD_ALLOWED) = ENCRYPTED_TEXT_PWD_ALLOWED Then
             chkENCRYPTED_TEXT_PWD_ALLOWED.Checked = True
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H100) = &H100 Then MsgBox("TEMP_DUPLICATE_ACCOUNT")
-        If (objData.Properties("userAccountControl").Value And &H200) = &H200 Then
+        If (objData.Properties("userAccountControl").Value And TEMP_DUPLICATE_ACCOUNT) = TEMP_DUPLICATE_ACCOUNT Then MsgBox("TEMP_DUPLICATE_ACCOUNT")
+        If (objData.Properties("userAccountControl").Value And NORMAL_ACCOUNT) = NORMAL_ACCOUNT Then
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H800) = &H800 Then
+        If (objData.Properties("userAccountControl").Value And INTERDOMAIN_TRUST_ACCOUNT) = INTERDOMAIN_TRUST_ACCOUNT Then
 
             MsgBox("INTERDOMAIN_TRUST_ACCOUNT")
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H1000) = &H1000 Then
+        If (objData.Properties("userAccountControl").Value And WORKSTATION_TRUST_ACCOUNT) = WORKSTATION_TRUST_ACCOUNT Then
 
             MsgBox("WORKSTATION_TRUST_ACCOUNT")
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H2000) = &H2000 Then
+        If (objData.Properties("userAccountControl").Value And SERVER_TRUST_ACCOUNT) = SERVER_TRUST_ACCOUNT Then
 
             MsgBox("SERVER_TRUST_ACCOUNT")
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H10000) = &H10000 Then
+        If (objData.Properties("userAccountControl").Value And DONT_EXPIRE_PASSWORD) = DONT_EXPIRE_PASSWORD Then
 
             chkDONT_EXPIRE_PASSWORD.Checked = True
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H20000) = &H20000 Then
+        If (objData.Properties("userAccountControl").Value And MNS_LOGON_ACCOUNT) = MNS_LOGON_ACCOUNT Then
 
             MsgBox("MNS_LOGON_ACCOUNT")
 
         End If
 
 
-        If (objData.Properties("userAccountControl").Value And &H40000) = &H40000 Then
+        If (objData.Properties("userAccountControl").Value And SMARTCARD_REQUIRED) = SMARTCARD_REQUIRED Then
 
             chkSMARTCARD_REQUIRED.Checked = True
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H80000) = &H80000 Then
+        If (objData.Properties("userAccountControl").Value And TRUSTED_FOR_DELEGATION) = TRUSTED_FOR_DELEGATION Then
 
             chkTRUSTED_FOR_DELEGATION.Checked = True
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H100000) = &H100000 Then
+        If (objData.Properties("userAccountControl").Value And NOT_DELEGATED) = NOT_DELEGATED Then
 
             chkNOT_DELEGATED.Checked = True
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H200000) = &H200000 Then
+        If (objData.Properties("userAccountControl").Value And USE_DES_KEY_ONLY) = USE_DES_KEY_ONLY Then
 
             chkUSE_DES_KEY_ONLY.Checked = True
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H400000) = &H400000 Then
+        If (objData.Properties("userAccountControl").Value And DONT_REQ_PREAUTH) = DONT_REQ_PREAUTH Then
 
             chkDONT_REQ_PREAUTH.Checked = True
 
         End If
 
-        If (objData.Properties("userAccountControl").Value And &H800000) = &H800000 Then _
+        If (objData.Properties("userAccountControl").Value And PASSWORD_EXPIRED) = PASSWORD_EXPIRED Then _
             MsgBox("PASSWORD_EXPIRED")
 
-        If (objData.Properties("userAccountControl").Value And &H1000000) = &H1000000 _
+        If (objData.Properties("userAccountControl").Value And TRUSTED_TO_AUTH_FOR_DELEGATION) = TRUSTED_TO_AUTH_FOR_DELEGATION _
          Then MsgBox("TRUSTED_TO_AUTH_FOR_DELEGATION")
 
 
@@ -293,22 +293,22 @@ Public Class dlgUpdUser_comp
                 ' rebuilt from the checkboxes, not merged with the stored bits. For example,
                 ' disabled plus password-never-expires gives &H200 Or &H2 Or &H10000 = &H10202
                 ' (66050).
-                objDE.Properties("userAccountControl").Value = &H200
+                objDE.Properties("userAccountControl").Value = NORMAL_ACCOUNT
 
-                If (objDE.Properties("userAccountControl").Value And &H1) = &H1 Then MsgBox("SCRIPT")
+                If (objDE.Properties("userAccountControl").Value And SCRIPT) = SCRIPT Then MsgBox("SCRIPT")
 
                 If chkACCOUNTDISABLE.Checked = True Then
 
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H2
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or ACCOUNTDISABLE
 
                 End If
 
 
-                If (objDE.Properties("userAccountControl").Value And &H8) = &H8 Then MsgBox("HOMEDIR_REQUIRED")
+                If (objDE.Properties("userAccountControl").Value And HOMEDIR_REQUIRED) = HOMEDIR_REQUIRED Then MsgBox("HOMEDIR_REQUIRED")
 
                 If chkLOCKOUT.Checked = True Then
 
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or LOCKOUT
 
                 End If
 
@@ -316,7 +316,7 @@ Public Class dlgUpdUser_comp
 
                     MsgBox("PASSWD_NOTREQD")
                     chkPASSWD_NOTREQD.Checked = True
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H20
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or PASSWD_NOTREQD
 
                 End If
 
@@ -325,7 +325,7 @@ Public Class dlgUpdUser_comp
 
                     MsgBox("PASSWD_CANT_CHANGE")
                     chkPASSWD_CANT_CHANGE.Checked = True
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H40
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or PASSWD_CANT_CHANGE
 
                 End If
 
@@ -333,34 +333,34 @@ Public Class dlgUpdUser_comp
 
 
                     chkENCRYPTED_TEXT_PWD_ALLOWED.Checked = True
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H80
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or ENCRYPTED_TEXT_PWD_ALLOWED
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H100) = &H100 Then
+                If (objDE.Properties("userAccountControl").Value And TEMP_DUPLICATE_ACCOUNT) = TEMP_DUPLICATE_ACCOUNT Then
 
                     MsgBox("TEMP_DUPLICATE_ACCOUNT")
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H200) = &H200 Then
+                If (objDE.Properties("userAccountControl").Value And NORMAL_ACCOUNT) = NORMAL_ACCOUNT Then
 
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H800) = &H800 Then
+                If (objDE.Properties("userAccountControl").Value And INTERDOMAIN_TRUST_ACCOUNT) = INTERDOMAIN_TRUST_ACCOUNT Then
 
                     MsgBox("INTERDOMAIN_TRUST_ACCOUNT")
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H1000) = &H1000 Then
+                If (objDE.Properties("userAccountControl").Value And WORKSTATION_TRUST_ACCOUNT) = WORKSTATION_TRUST_ACCOUNT Then
 
                     MsgBox("WORKSTATION_TRUST_ACCOUNT")
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H2000) = &H2000 Then
+                If (objDE.Properties("userAccountControl").Value And SERVER_TRUST_ACCOUNT) = SERVER_TRUST_ACCOUNT Then
 
                     MsgBox("SERVER_TRUST_ACCOUNT")
 
@@ -368,11 +368,11 @@ Public Class dlgUpdUser_comp
 
                 If chkDONT_EXPIRE_PASSWORD.Checked = True Then
 
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H10000
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or DONT_EXPIRE_PASSWORD
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H20000) = &H20000 Then
+                If (objDE.Properties("userAccountControl").Value And MNS_LOGON_ACCOUNT) = MNS_LOGON_ACCOUNT Then
 
                     MsgBox("MNS_LOGON_ACCOUNT")
 
@@ -380,41 +380,41 @@ Public Class dlgUpdUser_comp
 
                 If chkSMARTCARD_REQUIRED.Checked = True Then
 
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H40000
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or SMARTCARD_REQUIRED
 
                 End If
 
                 If chkTRUSTED_FOR_DELEGATION.Checked = True Then
 
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H80000
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or TRUSTED_FOR_DELEGATION
 
                 End If
 
                 If chkNOT_DELEGATED.Checked = True Then
 
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H100000
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or NOT_DELEGATED
 
                 End If
 
                 If chkUSE_DES_KEY_ONLY.Checked = True Then
 
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H200000
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or USE_DES_KEY_ONLY
 
                 End If
 
                 If chkDONT_REQ_PREAUTH.Checked = True Then
 
-                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or &H400000
+                    objDE.Properties("userAccountControl").Value = objDE.Properties("userAccountControl").Value Or DONT_REQ_PREAUTH
 
                 End If
 
-                If (objDE.Properties("userAccountControl").Value And &H800000) = &H800000 Then
+                If (objDE.Properties("userAccountControl").Value And PASSWORD_EXPIRED) = PASSWORD_EXPIRED Then
 
 
                     MsgBox("PASSWORD_EXPIRED")
 
                 End If
-                If (objDE.Properties("userAccountControl").Value And &H1000000) = &H1000000 Then
+                If (objDE.Properties("userAccountControl").Value And TRUSTED_TO_AUTH_FOR_DELEGATION) = TRUSTED_TO_AUTH_FOR_DELEGATION Then
 
 
 

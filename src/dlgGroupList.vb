@@ -15,14 +15,12 @@ Public Class dlgGroupList
         Dim intCount As Integer
         Dim strSelectValue()() As String = Nothing
         Dim myItem As ListViewItem
-        Dim strNo As String
         Dim strClass As String
         Dim strName As String
         Dim strAdsPath As String
 
         intCount = 0
         For Each myItem In Me.lvGroup.SelectedItems
-            strNo = myItem.SubItems.Item(0).Text
             strClass = myItem.SubItems.Item(1).Text
             strName = myItem.SubItems.Item(2).Text
             strAdsPath = myItem.SubItems.Item(3).Text
@@ -32,7 +30,7 @@ Public Class dlgGroupList
             ReDim Preserve strSelectValue(intCount)
             ReDim Preserve strSelectValue(intCount)(3)
 
-            strSelectValue(intCount)(0) = CStr(0)
+            strSelectValue(intCount)(0) = "0"
             strSelectValue(intCount)(1) = strClass
             strSelectValue(intCount)(2) = strName
             strSelectValue(intCount)(3) = strAdsPath

@@ -17,14 +17,12 @@ Public Class dlgMemberList
         Dim intCount As Integer
         Dim strSelectValue()() As String = Nothing
         Dim myItem As ListViewItem
-        Dim strNo As String
         Dim strClass As String
         Dim strName As String
         Dim strAdsPath As String
 
         intCount = 0
         For Each myItem In Me.lvMember.SelectedItems
-            strNo = myItem.SubItems.Item(0).Text
             strClass = myItem.SubItems.Item(1).Text
             strName = myItem.SubItems.Item(2).Text
             strAdsPath = myItem.SubItems.Item(3).Text
@@ -34,7 +32,7 @@ Public Class dlgMemberList
             ReDim Preserve strSelectValue(intCount)
             ReDim Preserve strSelectValue(intCount)(3)
 
-            strSelectValue(intCount)(0) = CStr(0)
+            strSelectValue(intCount)(0) = "0"
             strSelectValue(intCount)(1) = strClass
             strSelectValue(intCount)(2) = strName
             strSelectValue(intCount)(3) = strAdsPath

@@ -11,13 +11,10 @@ Public Class dlgOuTree
     End Sub
 
     Private Sub tvObj_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvObj.AfterSelect
-        Dim lvObj As ListView = Nothing
-        Dim srSV As System.IO.StreamWriter = Nothing
-
         Dim strAdsPath As String = "LDAP://" & e.Node.Tag
         ' Each selection searches under the chosen node so its child containers appear as the user
         ' browses.
-        pub_fncAdSerch(strAdsPath, tvObj, e.Node, "", lvObj, srSV, "", True, Me.Tag.ToString, 0, "", False)
+        pub_fncAdSerch(strAdsPath, tvObj, e.Node, "", Nothing, Nothing, "", True, Me.Tag.ToString, 0, "", False)
     End Sub
 
     Private Sub cmdUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdate.Click
@@ -67,8 +64,6 @@ Public Class dlgOuTree
 
     Private Sub dlgOuTree_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim Root As New TreeNode
-        Dim lvObj As ListView = Nothing
-        Dim srSV As System.IO.StreamWriter = Nothing
 
         ' The tree is rebuilt from the root on every show. The root node's key and Tag both hold
         ' the root path.
@@ -76,7 +71,7 @@ Public Class dlgOuTree
         Root = tvObj.Nodes.Add(pub_strRootAdsPath, pub_strRootDomainPath)
         Root.Tag = pub_strRootAdsPath
         Dim strAdsPath As String = "LDAP://" & Root.Tag
-        Call pub_fncAdSerch(strAdsPath, tvObj, Root, "", lvObj, srSV, "", True, Me.Tag.ToString, 0, "", False)
+        Call pub_fncAdSerch(strAdsPath, tvObj, Root, "", Nothing, Nothing, "", True, Me.Tag.ToString, 0, "", False)
 
     End Sub
 End Class

@@ -14,7 +14,6 @@ Public Class dlgUpdGroup
     Private Sub subGetData()
         Const subName = "subGetData"
         Dim objInfo As New DirectoryServices.DirectoryEntry(Me.Tag.ToString, pub_strAccount, pub_strPassword)
-        Dim objEx As Exception
 
         Try
             '-------------------------------------------------------------------------------------------
@@ -51,9 +50,8 @@ Public Class dlgUpdGroup
             AddPathAndProperties2(objInfo, lvPro, lvMember, lvGroup)
 
         Catch ex As Exception
-            objEx = ex
-            MsgBox("{" & subName & "}" & objEx.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly)
-            pub_fncLogOutPut(objEx.Message, "{" & subName & "}", True)
+            MsgBox("{" & subName & "}" & ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly)
+            pub_fncLogOutPut(ex.Message, "{" & subName & "}", True)
             objInfo.Dispose()
             Exit Sub
         End Try
@@ -79,10 +77,9 @@ Public Class dlgUpdGroup
         If MsgBox("更新してもよろしいですか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
 
         Dim objInfoMembers As DirectoryServices.DirectoryEntry
-        Dim i, j, k, l As String
+        Dim l As String
         Dim pubitem As ListViewItem
 
-        Dim objEx As Exception
         Const subName = "cmdUpdate_Click"
         Try
 
@@ -121,9 +118,6 @@ Public Class dlgUpdGroup
 
             'メンバ
             For Each pubitem In lvMember.Items
-                i = pubitem.SubItems(0).Text
-                j = pubitem.SubItems(1).Text
-                k = pubitem.SubItems(2).Text
                 l = pubitem.SubItems(3).Text
                 objInfoMembers = New DirectoryServices.DirectoryEntry("LDAP://" & l, pub_strAccount, pub_strPassword)
                 objInfoMembers.RefreshCache()
@@ -138,9 +132,6 @@ Public Class dlgUpdGroup
             Next
             '新規メンバをAdd
             For Each pubitem In lvMember.Items
-                i = pubitem.SubItems(0).Text
-                j = pubitem.SubItems(1).Text
-                k = pubitem.SubItems(2).Text
                 l = pubitem.SubItems(3).Text
                 If objInfo.Properties("member").Contains(l) Then Continue For
                 objInfo.Invoke("Add", New Object() {"LDAP://" & l})
@@ -148,9 +139,6 @@ Public Class dlgUpdGroup
 
             'グループ
             For Each pubitemGroup In lvGroup.Items
-                i = pubitemGroup.SubItems(0).Text
-                j = pubitemGroup.SubItems(1).Text
-                k = pubitemGroup.SubItems(2).Text
                 l = pubitemGroup.SubItems(3).Text
                 objGroup = New DirectoryServices.DirectoryEntry("LDAP://" & l, pub_strAccount, pub_strPassword)
                 objGroup.RefreshCache()
@@ -172,9 +160,6 @@ Public Class dlgUpdGroup
             Next
             '新規グループユーザにObjectをAdd
             For Each pubitemGroup In lvGroup.Items
-                i = pubitemGroup.SubItems(0).Text
-                j = pubitemGroup.SubItems(1).Text
-                k = pubitemGroup.SubItems(2).Text
                 l = pubitemGroup.SubItems(3).Text
                 If objInfo.Properties("memberOf").Contains(l) Then Continue For
                 objGroup = New DirectoryServices.DirectoryEntry("LDAP://" & l, pub_strAccount, pub_strPassword)
@@ -199,9 +184,8 @@ Public Class dlgUpdGroup
             Exit Sub
 
         Catch ex As Exception
-            objEx = ex
-            MsgBox("{" & subName & "}" & objEx.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly)
-            pub_fncLogOutPut(objEx.Message, "{" & subName & "}", True)
+            MsgBox("{" & subName & "}" & ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly)
+            pub_fncLogOutPut(ex.Message, "{" & subName & "}", True)
             Exit Sub
         End Try
     End Sub
@@ -224,7 +208,7 @@ Public Class dlgUpdGroup
         Dim additem As Boolean
         Dim dat1() As String
 
-        Dim i, j, k, l As String
+        Dim l As String
         Dim _strAdd(3) As String
         Dim lvamember As ListViewItem
 
@@ -237,9 +221,6 @@ Public Class dlgUpdGroup
             For Each dat1 In pub_strSelectValue
                 additem = True
                 For Each lvamember In lvMember.Items
-                    i = lvamember.SubItems(0).Text
-                    j = lvamember.SubItems(1).Text
-                    k = lvamember.SubItems(2).Text
                     l = lvamember.SubItems(3).Text
                     ' Duplicates are detected only by an exact match on the AdsPath column.
                     If l = dat1(3) Then additem = False
@@ -259,7 +240,7 @@ Public Class dlgUpdGroup
         Dim additem As Boolean
         Dim dat1() As String
 
-        Dim i, j, k, l As String
+        Dim l As String
         Dim _strAdd(3) As String
         Dim lvagroup As ListViewItem
 
@@ -272,9 +253,6 @@ Public Class dlgUpdGroup
             For Each dat1 In pub_strSelectValue
                 additem = True
                 For Each lvagroup In lvGroup.Items
-                    i = lvagroup.SubItems(0).Text
-                    j = lvagroup.SubItems(1).Text
-                    k = lvagroup.SubItems(2).Text
                     l = lvagroup.SubItems(3).Text
                     If l = dat1(3) Then additem = False
                 Next

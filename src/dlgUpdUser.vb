@@ -217,7 +217,7 @@ Public Class dlgUpdUser
                 ' Stores the day after the picked date as a FILETIME tick count in text form, so
                 ' the account stays valid through the whole picked day. Load subtracts the same
                 ' day.
-                oDe.Properties("accountExpires").Value = Convert.ToInt64(Me.dtpLimit.Value.AddDays(1).ToFileTime).ToString
+                oDe.Properties("accountExpires").Value = Me.dtpLimit.Value.AddDays(1).ToFileTime.ToString
             Else
                 ' Writes FILETIME 0, which the load step treats as "none", so the dialog shows
                 ' "none" again after a save.
@@ -257,11 +257,8 @@ Public Class dlgUpdUser
 
             ' Binds every listed group before any membership is touched. A group path that cannot
             ' be reached throws here, before any group or user attribute has been written.
-            Dim strsGID, strClass, strName, strAdsPath As String
+            Dim strAdsPath As String
             For Each lvi1 As ListViewItem In lvGroup.Items
-                strsGID = lvi1.SubItems(0).Text
-                strClass = lvi1.SubItems(1).Text
-                strName = lvi1.SubItems(2).Text
                 strAdsPath = lvi1.SubItems(3).Text
 
                 deTDAL = New DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
@@ -285,9 +282,6 @@ Public Class dlgUpdUser
 
             'グループにユーザーを追加
             For Each lvi1 As ListViewItem In lvGroup.Items
-                strsGID = lvi1.SubItems(0).Text
-                strClass = lvi1.SubItems(1).Text
-                strName = lvi1.SubItems(2).Text
                 strAdsPath = lvi1.SubItems(3).Text
                 If oDe.Properties("memberOf").Contains(strAdsPath) Then Continue For
 
@@ -345,11 +339,8 @@ Public Class dlgUpdUser
                 blnCheck = True
 
                 For Each lvi1 As ListViewItem In lvGroup.Items
-                    Dim strNum, strClass, strName, strAdsPath As String
+                    Dim strAdsPath As String
 
-                    strNum = lvi1.SubItems(0).Text
-                    strClass = lvi1.SubItems(1).Text
-                    strName = lvi1.SubItems(2).Text
                     strAdsPath = lvi1.SubItems(3).Text
 
                     If strAdsPath = iArray(3) Then blnCheck = False

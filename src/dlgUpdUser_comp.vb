@@ -13,12 +13,6 @@ Public Class dlgUpdUser_comp
         Dim objData As DirectoryEntry
         Dim objData2 As DirectoryEntry
         Dim objIADsUser As ActiveDs.IADsUser
-        Dim objPwdLastSet As DirectoryServices.PropertyValueCollection
-
-        Dim strAdminName As String
-        Dim strPassword As String
-        Dim strDomainName As String
-        Dim strUserName As String
 
         ' Me.Tag must hold the ADsPath before the form is shown. This line is outside the Try, so
         ' a missing Tag fails without the logged message. RefreshCache loads the attributes once
@@ -73,7 +67,7 @@ Public Class dlgUpdUser_comp
         For i As Integer = 68 To 90
 
 
-            cmbhomeDrive.Items.Add(CStr(Chr(i)) & ":")
+            cmbhomeDrive.Items.Add(Chr(i) & ":")
 
         Next
         ' A missing homeDrive has Value Nothing, which VB compares equal to "". Such accounts are
@@ -112,18 +106,11 @@ Public Class dlgUpdUser_comp
 
 
 
-        objIADsUser = objData.NativeObject
-        objPwdLastSet = objData.Properties("pwdLastSet")
-
-        strAdminName = pub_strAccount
-        strPassword = pub_strPassword
-        strDomainName = pub_strRootDomainPath
-        strUserName = CStr(objData.Properties("sAMAccountName").Value)
         objData2 = New DirectoryEntry()
-        objData2.Username = strAdminName
-        objData2.Password = strPassword
-        objData2.Path = "WinNT://" & strDomainName.Trim & "/" & _
-        strUserName.Trim & ",user"
+        objData2.Username = pub_strAccount
+        objData2.Password = pub_strPassword
+        objData2.Path = "WinNT://" & pub_strRootDomainPath.Trim & "/" & _
+        CStr(objData.Properties("sAMAccountName").Value).Trim & ",user"
         objIADsUser = objData2.NativeObject
 
         ' subGetData runs again after each update, so every box is cleared first. Without this, a

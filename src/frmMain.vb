@@ -262,18 +262,12 @@ Public Class frmMain
     Private Sub lvObj_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvObj.MouseDoubleClick
         Dim strAdsPath As String = ""
         Dim objLI As ListViewItem
-        Dim strNo As String
-        Dim strClass As String
-        Dim strName As String
         Dim strPath As String
 
         Dim blnChange As Boolean
         Dim blnUpDate As Boolean
 
         For Each objLI In lvObj.SelectedItems
-            strNo = objLI.SubItems(0).Text
-            strClass = objLI.SubItems(1).Text
-            strName = objLI.SubItems(2).Text
             strPath = objLI.SubItems(3).Text
             Call subUpDateCheck(blnChange, blnUpDate, strPath)
             strAdsPath = "LDAP://" & strPath
@@ -463,7 +457,6 @@ Public Class frmMain
         Dim blnUpDate As Boolean
         Dim objTN As TreeNode = New TreeNode
         strADsPath = fncCheckClick(blnChange, blnUpDate, objTN)
-        Dim objTempFile As StreamWriter = Nothing
         Dim frmOpt As dlgOutPut = New dlgOutPut
         If strADsPath <> "" Then
 
@@ -491,8 +484,6 @@ Public Class frmMain
         Dim strObject As String = "LDAP://CN=TestUser,OU=テスト,DC=localdomain,DC=com"
 
         ' グループメンバに登録，Commit()も忘れずに
-        Dim retVal As String = ""
-
         root.Invoke("Add", New Object() {strObject})
         root.CommitChanges()
     End Sub
@@ -507,8 +498,6 @@ Public Class frmMain
         Dim strObject As String = "CN=TestUser,OU=テスト,DC=localdomain,DC=com"
 
         ' グループメンバに登録，Commit()も忘れずに
-        Dim retVal As String = ""
-
         entry.Properties("member").Add(strObject)
         entry.CommitChanges()
     End Sub
@@ -533,27 +522,27 @@ Public Class frmMain
             If blnChange Then
                 Dim strClassName As String
 
-                strClassName = deTarget.SchemaClassName.ToString
+                strClassName = deTarget.SchemaClassName
 
                 If strClassName = "organizationalUnit" Then
-                    dlgUpdOu.Tag = deTarget.Path.ToString
+                    dlgUpdOu.Tag = deTarget.Path
                     dlgUpdOu.ShowDialog()
                     dlgUpdOu.Dispose()
                 ElseIf strClassName = "group" Then
-                    dlgUpdGroup.Tag = deTarget.Path.ToString
+                    dlgUpdGroup.Tag = deTarget.Path
                     dlgUpdGroup.ShowDialog()
                     dlgUpdGroup.Dispose()
                 ElseIf strClassName = "user" Then
-                    dlgUpdUser.Tag = deTarget.Path.ToString
+                    dlgUpdUser.Tag = deTarget.Path
                     dlgUpdUser.ShowDialog()
                     dlgUpdUser.Dispose()
                 Else
-                    dlgDetail.Tag = deTarget.Path.ToString
+                    dlgDetail.Tag = deTarget.Path
                     dlgDetail.ShowDialog()
                     dlgDetail.Dispose()
                 End If
             Else
-                dlgDetail.Tag = deTarget.Path.ToString
+                dlgDetail.Tag = deTarget.Path
                 dlgDetail.ShowDialog()
                 dlgDetail.Dispose()
 

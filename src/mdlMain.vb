@@ -137,8 +137,7 @@ Module mdlMain
                         Dim largeInt As ActiveDs.IADsLargeInteger = entry.Properties(name).Item(0)
                         Dim time As Long = CLng(largeInt.HighPart) << 32 Or (largeInt.LowPart And &HFFFFFFFFL)
                         ' FromFileTimeはUTCの値を引数に持つ
-                        Dim date1 As DateTime = DateTime.FromFileTime(time)
-                        vstrValue2 = date1
+                        vstrValue2 = DateTime.FromFileTime(time)
 
                     Catch ex As Exception
                         Try
@@ -275,8 +274,6 @@ Module mdlMain
         If vntActiveLic = False And blnErr = False Then
 
         Else
-            Dim ofd As New SaveFileDialog
-
             If blnErr = True Then
 
                 strFilePath = pub_strErrPath
@@ -332,15 +329,12 @@ Module mdlMain
         Dim vntCnt As Integer
         Dim blnChk As Boolean = True
         Dim vntcellpoint As String = ""
-        Dim vntActiveLic As Boolean
-        Dim vntRtn As Boolean = True
 
         Dim vstrValue As String = ""
         Dim vTemp(-1) As String
         Dim lvItem As ListViewItem
 
         If Not strFilePath = "" Then
-            vntCnt = 1
             For vntCnt = 1 To vintTabCnt
                 vntcellpoint &= vbTab
             Next
@@ -441,8 +435,7 @@ Module mdlMain
             Dim strMsgName As String = "pub_fncAdSerch"
             MsgBox("{" & strMsgName & "}" & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Call pub_fncLogOutPut(ex.Message, "{" & strMsgName & "}", True)
-            vntRtn = False
-            Return vntRtn
+            Return False
         End Try
 
         parent.Dispose()

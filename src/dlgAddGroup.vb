@@ -35,23 +35,23 @@ Public Class dlgAddGroup
             Exit Sub
         End If
 
-        Dim pub_DirectoryEntry As System.DirectoryServices.DirectoryEntry
-        Dim pub_NewEntry As System.DirectoryServices.DirectoryEntry
+        Dim dirEntParent As System.DirectoryServices.DirectoryEntry
+        Dim dirEntGroup As System.DirectoryServices.DirectoryEntry
 
         Dim msg As String
         Dim GroupFlg As Integer = 0
 
         ' Me.Tag must hold the LDAP path of the target container before the click. A missing Tag
         ' throws here, outside the Try.
-        Dim tempP As String = Me.Tag.ToString
+        Dim strAdsPath As String = Me.Tag.ToString
 
         Try
             ''ディレクトリに接続
-            pub_DirectoryEntry = New System.DirectoryServices.DirectoryEntry(tempP, pub_strAccount, pub_strPassword)
+            dirEntParent = New System.DirectoryServices.DirectoryEntry(strAdsPath, pub_strAccount, pub_strPassword)
 
             ' Forces the bind, so a bad path or credentials fail here before any child entry is
             ' created.
-            pub_DirectoryEntry.RefreshCache()
+            dirEntParent.RefreshCache()
         Catch ex As Exception
             Dim procName As String = "cmdUpdate_Click"
             Call MsgBox("{" & procName & "}" & ex.Message, MsgBoxStyle.Critical)
@@ -62,21 +62,21 @@ Public Class dlgAddGroup
 
         Try
             ''新規に作成
-            pub_NewEntry = pub_DirectoryEntry.Children.Add("CN=" & txtname.Text, "group")
+            dirEntGroup = dirEntParent.Children.Add("CN=" & txtname.Text, "group")
 
             ''名前(必須)
-            pub_NewEntry.Properties("displayName").Add(txtname.Text)
-            pub_NewEntry.Properties("sAMAccountName").Add(txtsAMAccountName.Text)
+            dirEntGroup.Properties("displayName").Add(txtname.Text)
+            dirEntGroup.Properties("sAMAccountName").Add(txtsAMAccountName.Text)
 
             ''その他属性
             If txtdescription.Text <> "" Then
-                pub_NewEntry.Properties("description").Add(txtdescription.Text) '説明
+                dirEntGroup.Properties("description").Add(txtdescription.Text) '説明
             End If
             If txtmail.Text <> "" Then
-                pub_NewEntry.Properties("mail").Add(txtmail.Text) '電子メール
+                dirEntGroup.Properties("mail").Add(txtmail.Text) '電子メール
             End If
             If txtinfo.Text <> "" Then
-                pub_NewEntry.Properties("info").Add(txtinfo.Text) 'メモ
+                dirEntGroup.Properties("info").Add(txtinfo.Text) 'メモ
             End If
 
             ''グループの範囲
@@ -103,15 +103,15 @@ Public Class dlgAddGroup
             ' If no scope and not security is checked, groupType is not written at all.
             If GroupFlg <> 0 Then
                 ''FLAG操作
-                pub_NewEntry.Properties("groupType").Add(GroupFlg)
+                dirEntGroup.Properties("groupType").Add(GroupFlg)
             End If
 
-            pub_NewEntry.CommitChanges()
+            dirEntGroup.CommitChanges()
 
-            msg = "「" & pub_DirectoryEntry.Properties("Name").Value.ToString & "」に" & "[" & txtname.Text & "]を作成しました。"
+            msg = "「" & dirEntParent.Properties("Name").Value.ToString & "」に" & "[" & txtname.Text & "]を作成しました。"
 
-            pub_NewEntry.Dispose()
-            pub_DirectoryEntry.Dispose()
+            dirEntGroup.Dispose()
+            dirEntParent.Dispose()
 
             Call pub_fncLogOutPut(msg, "", False)
 

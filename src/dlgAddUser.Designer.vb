@@ -40,7 +40,7 @@ Partial Class dlgAddUser
         Me.chkACCOUNTDISABLE = New System.Windows.Forms.CheckBox
         Me.chkDONT_EXPIRE_PASSWORD = New System.Windows.Forms.CheckBox
         Me.chkPASSWD_CANT_CHANGE = New System.Windows.Forms.CheckBox
-        Me.chkPASSWD_NOTREQD = New System.Windows.Forms.CheckBox
+        Me.chkpwdLastSet = New System.Windows.Forms.CheckBox
         Me.SuspendLayout()
         '
         'cmdUpdate
@@ -231,15 +231,15 @@ Partial Class dlgAddUser
         Me.chkPASSWD_CANT_CHANGE.Text = "ユーザーはパスワードを変更できない"
         Me.chkPASSWD_CANT_CHANGE.UseVisualStyleBackColor = True
         '
-        'chkPASSWD_NOTREQD
+        'chkpwdLastSet
         '
-        Me.chkPASSWD_NOTREQD.AutoSize = True
-        Me.chkPASSWD_NOTREQD.Location = New System.Drawing.Point(73, 320)
-        Me.chkPASSWD_NOTREQD.Name = "chkPASSWD_NOTREQD"
-        Me.chkPASSWD_NOTREQD.Size = New System.Drawing.Size(260, 16)
-        Me.chkPASSWD_NOTREQD.TabIndex = 8
-        Me.chkPASSWD_NOTREQD.Text = "ユーザーは次回ログオン時にパスワード変更が必要"
-        Me.chkPASSWD_NOTREQD.UseVisualStyleBackColor = True
+        Me.chkpwdLastSet.AutoSize = True
+        Me.chkpwdLastSet.Location = New System.Drawing.Point(73, 320)
+        Me.chkpwdLastSet.Name = "chkpwdLastSet"
+        Me.chkpwdLastSet.Size = New System.Drawing.Size(260, 16)
+        Me.chkpwdLastSet.TabIndex = 8
+        Me.chkpwdLastSet.Text = "ユーザーは次回ログオン時にパスワード変更が必要"
+        Me.chkpwdLastSet.UseVisualStyleBackColor = True
         '
         'dlgAddUser
         '
@@ -249,7 +249,7 @@ Partial Class dlgAddUser
         Me.Controls.Add(Me.chkACCOUNTDISABLE)
         Me.Controls.Add(Me.chkDONT_EXPIRE_PASSWORD)
         Me.Controls.Add(Me.chkPASSWD_CANT_CHANGE)
-        Me.Controls.Add(Me.chkPASSWD_NOTREQD)
+        Me.Controls.Add(Me.chkpwdLastSet)
         Me.Controls.Add(Me.txtPassConf)
         Me.Controls.Add(Me.txtPass)
         Me.Controls.Add(Me.Label2)
@@ -300,6 +300,6 @@ Partial Class dlgAddUser
     Friend WithEvents chkACCOUNTDISABLE As System.Windows.Forms.CheckBox
     Friend WithEvents chkDONT_EXPIRE_PASSWORD As System.Windows.Forms.CheckBox
     Friend WithEvents chkPASSWD_CANT_CHANGE As System.Windows.Forms.CheckBox
-    Friend WithEvents chkPASSWD_NOTREQD As System.Windows.Forms.CheckBox
+    Friend WithEvents chkpwdLastSet As System.Windows.Forms.CheckBox
 
 End Class

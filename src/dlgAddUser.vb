@@ -64,18 +64,18 @@ Public Class dlgAddUser
         Dim ADPath As String
         ADPath = Me.Tag.ToString()
 
-        Dim obj1 As DirectoryEntry
-        Dim obj2 As DirectoryEntry
+        Dim dirEntParent As DirectoryEntry
+        Dim dirEntUser As DirectoryEntry
         Dim blnCreated As Boolean = False
 
 
         Try
-            obj1 = New DirectoryEntry(ADPath, _
+            dirEntParent = New DirectoryEntry(ADPath, _
                                     pub_strAccount, _
                                     pub_strPassword)
             ' RefreshCache forces the bind, so a bad path or bad credentials fail here, before
             ' anything is created.
-            obj1.RefreshCache()
+            dirEntParent.RefreshCache()
         Catch ex As Exception
             fncName = "cmdUpdate_Click"
             MsgBox("{" & fncName & "}" & ex.Message, MsgBoxStyle.Critical)
@@ -84,25 +84,25 @@ Public Class dlgAddUser
         End Try
 
         Try
-            obj2 = obj1.Children.Add("CN=" & Me.txtname.Text, "user")
+            dirEntUser = dirEntParent.Children.Add("CN=" & Me.txtname.Text, "user")
 
-            obj2.Properties("displayName").Add(Me.txtname.Text)
-            obj2.Properties("userPrincipalName").Add(Me.txtuserPrincipalName.Text)
-            obj2.Properties("sAMAccountName").Add(Me.txtsAMAccountName.Text)
+            dirEntUser.Properties("displayName").Add(Me.txtname.Text)
+            dirEntUser.Properties("userPrincipalName").Add(Me.txtuserPrincipalName.Text)
+            dirEntUser.Properties("sAMAccountName").Add(Me.txtsAMAccountName.Text)
 
             If Me.txtsn.Text <> "" Then
-                obj2.Properties("sn").Add(Me.txtsn.Text)
+                dirEntUser.Properties("sn").Add(Me.txtsn.Text)
             End If
             If Me.txtgivenName.Text <> "" Then
-                obj2.Properties("givenName").Add(Me.txtgivenName.Text)
+                dirEntUser.Properties("givenName").Add(Me.txtgivenName.Text)
             End If
 
             ' The user must exist in the directory before setPassword can be invoked, so this
             ' first commit cannot move below the password step.
-            obj2.CommitChanges()
+            dirEntUser.CommitChanges()
             blnCreated = True
 
-            obj2.Invoke("setPassword", New Object() {Me.txtPass.Text})
+            dirEntUser.Invoke("setPassword", New Object() {Me.txtPass.Text})
 
             'UserAccountControlを決定するために必要
             lngUAC = UF_NORMAL_ACCOUNT
@@ -117,21 +117,21 @@ Public Class dlgAddUser
             End If
             ' Example: normal account with a password that never expires is 0x200 Or 0x10000 =
             ' 0x10200 (66048), and a disabled normal account is 0x202 (514).
-            obj2.Properties("userAccountControl").Value = lngUAC
+            dirEntUser.Properties("userAccountControl").Value = lngUAC
 
-            If Me.chkPASSWD_NOTREQD.Checked = True Then
+            If Me.chkpwdLastSet.Checked = True Then
                 ' A pwdLastSet of 0 makes the user change the password at next logon, which is
                 ' what this box's label asks for.
-                obj2.Properties("pwdLastSet").Value = 0
+                dirEntUser.Properties("pwdLastSet").Value = 0
             End If
 
             If Me.chkPASSWD_CANT_CHANGE.Checked = True Then
 
-                Dim blnCan As Boolean
+                Dim blnCannotChange As Boolean
                 Dim sd As ActiveDs.IADsSecurityDescriptor
                 Dim dacl As ActiveDs.IADsAccessControlList
-                blnCan = True '//ユーザーはパスワードを変更できない
-                sd = obj2.InvokeGet("ntSecurityDescriptor")
+                blnCannotChange = True '//ユーザーはパスワードを変更できない
+                sd = dirEntUser.InvokeGet("ntSecurityDescriptor")
                 dacl = sd.DiscretionaryAcl
                 Dim ace As ActiveDs.IADsAccessControlEntry
 
@@ -141,14 +141,14 @@ Public Class dlgAddUser
                 For Each ace In dacl
                     If UCase(ace.ObjectType) <> CHANGE_PASSWORD_GUID Then Continue For
                     If ace.Trustee = "Everyone" Then
-                        If blnCan Then '//ユーザーはパスワードを変更できない
+                        If blnCannotChange Then '//ユーザーはパスワードを変更できない
                             ace.AceType = 6
                         Else
                             ace.AceType = 5
                         End If
                     End If
                     If ace.Trustee = "NT AUTHORITY\SELF" Then
-                        If blnCan Then '//ユーザーはパスワードを変更できない
+                        If blnCannotChange Then '//ユーザーはパスワードを変更できない
                             ace.AceType = 6
                         Else
                             ace.AceType = 5
@@ -158,17 +158,17 @@ Public Class dlgAddUser
                 Next ace
                 ' The changed descriptor is only written to the directory by the following
                 ' CommitChanges.
-                obj2.InvokeSet("ntSecurityDescriptor", New Object() {sd})
+                dirEntUser.InvokeSet("ntSecurityDescriptor", New Object() {sd})
             End If
             '/ユーザーアカウントの詳細設定
 
 
 
-            obj2.CommitChanges()
+            dirEntUser.CommitChanges()
             ' The container name is read before both entries are disposed.
-            strMsg = "「" & obj1.Properties("Name").Value.ToString & "」に[" & txtname.Text & "]を作成しました。"
-            obj2.Dispose()
-            obj1.Dispose()
+            strMsg = "「" & dirEntParent.Properties("Name").Value.ToString & "」に[" & txtname.Text & "]を作成しました。"
+            dirEntUser.Dispose()
+            dirEntParent.Dispose()
 
             pub_fncLogOutPut(strMsg, "", False)
             MsgBox(strMsg, MsgBoxStyle.Information)
@@ -177,7 +177,7 @@ Public Class dlgAddUser
         Catch ex As Exception
             ' A user that the first CommitChanges created is deleted again, so a retry from the
             ' dialog, which stays open, can create it.
-            If blnCreated Then obj2.DeleteTree()
+            If blnCreated Then dirEntUser.DeleteTree()
             fncName = "cmdUpdate_Click"
             MsgBox("{" & fncName & "}" & ex.Message, MsgBoxStyle.Critical)
             pub_fncLogOutPut(ex.Message, "{" & fncName & "}", True)
@@ -190,25 +190,25 @@ Public Class dlgAddUser
     ''' These three handlers keep the next-logon-change box exclusive with the other two. Unchecking
     ''' it here raises the event again with Checked False, which does nothing.
     ''' </summary>
-    Private Sub chkPASSWD_NOTREQD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPASSWD_NOTREQD.CheckedChanged
-        If Me.chkPASSWD_NOTREQD.Checked = True Then
+    Private Sub chkpwdLastSet_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkpwdLastSet.CheckedChanged
+        If Me.chkpwdLastSet.Checked = True Then
             If Me.chkDONT_EXPIRE_PASSWORD.Checked = True Then
                 MsgBox("[パスワードを無期限にする]が指定されました。" & vbCrLf & _
                        "ユーザーは次回ログオン時にパスワードの変更を要求されません。", MsgBoxStyle.Exclamation)
-                Me.chkPASSWD_NOTREQD.Checked = False
+                Me.chkpwdLastSet.Checked = False
 
             End If
             If Me.chkPASSWD_CANT_CHANGE.Checked = True Then
                 MsgBox("[ユーザーは次回ログオン時にパスワード変更が必要]と[ユーザーはパスワードを変更できない]" & vbCrLf & _
                        "の両方を同じユーザーに呈して選ぶことはできません。", MsgBoxStyle.Exclamation)
-                Me.chkPASSWD_NOTREQD.Checked = False
+                Me.chkpwdLastSet.Checked = False
             End If
         End If
     End Sub
 
     Private Sub chkPASSWD_CANT_CHANGE_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPASSWD_CANT_CHANGE.CheckedChanged
         If Me.chkPASSWD_CANT_CHANGE.Checked = True Then
-            If Me.chkPASSWD_NOTREQD.Checked = True Then
+            If Me.chkpwdLastSet.Checked = True Then
                 MsgBox("[ユーザーは次回ログオン時にパスワード変更が必要]と[ユーザーはパスワードを変更できない]" & vbCrLf & _
                        "の両方を同じユーザーに呈して選ぶことはできません。", MsgBoxStyle.Exclamation)
                 Me.chkPASSWD_CANT_CHANGE.Checked = False
@@ -218,10 +218,10 @@ Public Class dlgAddUser
 
     Private Sub chkDONT_EXPIRE_PASSWORD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDONT_EXPIRE_PASSWORD.CheckedChanged
         If Me.chkDONT_EXPIRE_PASSWORD.Checked = True Then
-            If Me.chkPASSWD_NOTREQD.Checked = True Then
+            If Me.chkpwdLastSet.Checked = True Then
                 MsgBox("[パスワードを無期限にする]が指定されました。" & vbCrLf & _
                        "ユーザーは次回ログオン時にパスワードの変更を要求されません。", MsgBoxStyle.Exclamation)
-                Me.chkPASSWD_NOTREQD.Checked = False
+                Me.chkpwdLastSet.Checked = False
 
             End If
         End If

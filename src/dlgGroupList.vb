@@ -43,7 +43,7 @@ Public Class dlgGroupList
         Me.Close()
     End Sub
 
-    Private Sub dlgMemberList_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub dlgGroupList_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         'ルートOUをバインド
         Dim objpDirectoryEntry As New System.DirectoryServices.DirectoryEntry("LDAP://" & pub_strRootAdsPath, pub_strAccount, pub_strPassword)
 

@@ -26,14 +26,14 @@ Public Class dlgOuTree
             ' DefaultButton2 makes No the default, so pressing Enter does not move the object.
             If MsgBox("「" & strMoveName & "」へ移動します。よろしいですか？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
                 Dim deObj As System.DirectoryServices.DirectoryEntry
-                Dim de1 As System.DirectoryServices.DirectoryEntry
+                Dim deMoveOu As System.DirectoryServices.DirectoryEntry
                 Try
                     deObj = New System.DirectoryServices.DirectoryEntry(Me.Tag.ToString, pub_strAccount, pub_strPassword)
                     ' RefreshCache forces the bind, so a missing object or bad credentials fail
                     ' here rather than inside MoveTo.
                     deObj.RefreshCache()
-                    de1 = New System.DirectoryServices.DirectoryEntry("LDAP://" & strMoveAdsPath, pub_strAccount, pub_strPassword)
-                    de1.RefreshCache()
+                    deMoveOu = New System.DirectoryServices.DirectoryEntry("LDAP://" & strMoveAdsPath, pub_strAccount, pub_strPassword)
+                    deMoveOu.RefreshCache()
                 Catch exc As Exception
                     Dim strFuncName As String = "cmdUpdate_Click"
                     MsgBox("{" & strFuncName & "}" & exc.Message, MsgBoxStyle.Critical)
@@ -43,7 +43,7 @@ Public Class dlgOuTree
                 ' Bind errors and move errors are reported and logged separately, and either one
                 ' leaves the object where it was.
                 Try
-                    deObj.MoveTo(de1)
+                    deObj.MoveTo(deMoveOu)
                 Catch exc As Exception
                     Dim strFuncName As String = "cmdUpdate_Click"
                     MsgBox("{" & strFuncName & "}" & exc.Message, MsgBoxStyle.Critical)
@@ -55,7 +55,7 @@ Public Class dlgOuTree
                 pub_fncLogOutPut(strLogMessage, "", False)
                 MsgBox(strLogMessage, MsgBoxStyle.Information)
                 deObj.Close()
-                de1.Close()
+                deMoveOu.Close()
                 Me.Close()
             End If
         End If

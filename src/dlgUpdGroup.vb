@@ -1,7 +1,7 @@
 Option Explicit On
 Public Class dlgUpdGroup
 
-    Private Sub cmdEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
@@ -71,20 +71,20 @@ Public Class dlgUpdGroup
     Private Sub cmdUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdate.Click
         '変数定義
         Dim objInfo As DirectoryServices.DirectoryEntry
-        Dim pvsMsg As String
+        Dim strMsg As String
 
         '確認
         If MsgBox("更新してもよろしいですか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
 
         Dim objInfoMembers As DirectoryServices.DirectoryEntry
-        Dim l As String
-        Dim pubitem As ListViewItem
+        Dim strAdsPath As String
+        Dim lviMember As ListViewItem
 
         Const subName = "cmdUpdate_Click"
         Try
 
             Dim objGroup As DirectoryServices.DirectoryEntry
-            Dim pubitemGroup As ListViewItem
+            Dim lviGroup As ListViewItem
             '追加
 
             '変数、オブジェクト初期化
@@ -117,9 +117,9 @@ Public Class dlgUpdGroup
             End If
 
             'メンバ
-            For Each pubitem In lvMember.Items
-                l = pubitem.SubItems(3).Text
-                objInfoMembers = New DirectoryServices.DirectoryEntry("LDAP://" & l, pub_strAccount, pub_strPassword)
+            For Each lviMember In lvMember.Items
+                strAdsPath = lviMember.SubItems(3).Text
+                objInfoMembers = New DirectoryServices.DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
                 objInfoMembers.RefreshCache()
                 objInfoMembers.Dispose()
             Next
@@ -131,16 +131,16 @@ Public Class dlgUpdGroup
                 objInfo.Invoke("Remove", New Object() {"LDAP://" & _member})
             Next
             '新規メンバをAdd
-            For Each pubitem In lvMember.Items
-                l = pubitem.SubItems(3).Text
-                If objInfo.Properties("member").Contains(l) Then Continue For
-                objInfo.Invoke("Add", New Object() {"LDAP://" & l})
+            For Each lviMember In lvMember.Items
+                strAdsPath = lviMember.SubItems(3).Text
+                If objInfo.Properties("member").Contains(strAdsPath) Then Continue For
+                objInfo.Invoke("Add", New Object() {"LDAP://" & strAdsPath})
             Next
 
             'グループ
-            For Each pubitemGroup In lvGroup.Items
-                l = pubitemGroup.SubItems(3).Text
-                objGroup = New DirectoryServices.DirectoryEntry("LDAP://" & l, pub_strAccount, pub_strPassword)
+            For Each lviGroup In lvGroup.Items
+                strAdsPath = lviGroup.SubItems(3).Text
+                objGroup = New DirectoryServices.DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
                 objGroup.RefreshCache()
                 objGroup.Dispose()
             Next
@@ -159,10 +159,10 @@ Public Class dlgUpdGroup
                 objAdd.Dispose()
             Next
             '新規グループユーザにObjectをAdd
-            For Each pubitemGroup In lvGroup.Items
-                l = pubitemGroup.SubItems(3).Text
-                If objInfo.Properties("memberOf").Contains(l) Then Continue For
-                objGroup = New DirectoryServices.DirectoryEntry("LDAP://" & l, pub_strAccount, pub_strPassword)
+            For Each lviGroup In lvGroup.Items
+                strAdsPath = lviGroup.SubItems(3).Text
+                If objInfo.Properties("memberOf").Contains(strAdsPath) Then Continue For
+                objGroup = New DirectoryServices.DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
                 objGroup.RefreshCache()
                 objGroup.Properties("member").Add(objInfo.Properties("distinguishedName").Value)
                 objGroup.CommitChanges()
@@ -170,7 +170,7 @@ Public Class dlgUpdGroup
             Next
 
             '変数定義
-            pvsMsg = "「" & objInfo.Properties("Name").Value.ToString & "」を更新しました。"
+            strMsg = "「" & objInfo.Properties("Name").Value.ToString & "」を更新しました。"
             'ファイナライズ
             objInfo.CommitChanges()
             objInfo.Dispose()
@@ -178,9 +178,9 @@ Public Class dlgUpdGroup
             ' Cache をクリア
             subGetData()
 
-            pub_fncLogOutPut(pvsMsg, "")
+            pub_fncLogOutPut(strMsg, "")
             '表示
-            MsgBox(pvsMsg, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
+            MsgBox(strMsg, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
             Exit Sub
 
         Catch ex As Exception
@@ -206,11 +206,11 @@ Public Class dlgUpdGroup
 
     Private Sub cmdMemberAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMemberAdd.Click
         Dim additem As Boolean
-        Dim dat1() As String
+        Dim strSelectRow() As String
 
-        Dim l As String
+        Dim strAdsPath As String
         Dim _strAdd(3) As String
-        Dim lvamember As ListViewItem
+        Dim lviMember As ListViewItem
 
         ' The picker is shown with this group's path. It leaves its choice in pub_strSelectValue
         ' as four strings per entry, in column order.
@@ -218,18 +218,18 @@ Public Class dlgUpdGroup
         dlgMemberList.ShowDialog()
 
         If Not pub_strSelectValue Is Nothing Then
-            For Each dat1 In pub_strSelectValue
+            For Each strSelectRow In pub_strSelectValue
                 additem = True
-                For Each lvamember In lvMember.Items
-                    l = lvamember.SubItems(3).Text
+                For Each lviMember In lvMember.Items
+                    strAdsPath = lviMember.SubItems(3).Text
                     ' Duplicates are detected only by an exact match on the AdsPath column.
-                    If l = dat1(3) Then additem = False
+                    If strAdsPath = strSelectRow(3) Then additem = False
                 Next
                 If additem = True Then
-                    _strAdd(0) = dat1(0)
-                    _strAdd(1) = dat1(1)
-                    _strAdd(2) = dat1(2)
-                    _strAdd(3) = dat1(3)
+                    _strAdd(0) = strSelectRow(0)
+                    _strAdd(1) = strSelectRow(1)
+                    _strAdd(2) = strSelectRow(2)
+                    _strAdd(3) = strSelectRow(3)
                     lvMember.Items.Add(New ListViewItem(_strAdd))
                 End If
             Next
@@ -238,11 +238,11 @@ Public Class dlgUpdGroup
 
     Private Sub cmdGroupAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGroupAdd.Click
         Dim additem As Boolean
-        Dim dat1() As String
+        Dim strSelectRow() As String
 
-        Dim l As String
+        Dim strAdsPath As String
         Dim _strAdd(3) As String
-        Dim lvagroup As ListViewItem
+        Dim lviGroup As ListViewItem
 
         ' The parent-group picker works the same way as the member picker, with the same
         ' four-column entries and the same duplicate check.
@@ -250,17 +250,17 @@ Public Class dlgUpdGroup
         dlgGroupList.ShowDialog()
 
         If Not pub_strSelectValue Is Nothing Then
-            For Each dat1 In pub_strSelectValue
+            For Each strSelectRow In pub_strSelectValue
                 additem = True
-                For Each lvagroup In lvGroup.Items
-                    l = lvagroup.SubItems(3).Text
-                    If l = dat1(3) Then additem = False
+                For Each lviGroup In lvGroup.Items
+                    strAdsPath = lviGroup.SubItems(3).Text
+                    If strAdsPath = strSelectRow(3) Then additem = False
                 Next
                 If additem = True Then
-                    _strAdd(0) = dat1(0)
-                    _strAdd(1) = dat1(1)
-                    _strAdd(2) = dat1(2)
-                    _strAdd(3) = dat1(3)
+                    _strAdd(0) = strSelectRow(0)
+                    _strAdd(1) = strSelectRow(1)
+                    _strAdd(2) = strSelectRow(2)
+                    _strAdd(3) = strSelectRow(3)
                     lvGroup.Items.Add(New ListViewItem(_strAdd))
                 End If
             Next

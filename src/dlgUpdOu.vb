@@ -1,5 +1,5 @@
 Public Class dlgUpdOu
-    Private Sub cmdEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub

@@ -17,7 +17,7 @@ Public Class dlgUpdUser
         Try
             '【変数定義】
             Dim oDe As DirectoryEntry = Nothing
-            Dim intCnt1 As Integer
+            Dim intDrive As Integer
 
             ' Tag must hold the object's ADsPath before the form is shown.
             oDe = New DirectoryEntry(Me.Tag.ToString, pub_strAccount, pub_strPassword)
@@ -61,8 +61,8 @@ Public Class dlgUpdUser
             Me.cmbhomeDrive.Items.Clear()
             ' Offers drive letters D: through Z: only. A value read from the directory can still
             ' fall outside this range, because the combo text is set directly.
-            For intCnt1 = Asc("D") To Asc("Z")
-                Me.cmbhomeDrive.Items.Add(Chr(intCnt1) & ":")
+            For intDrive = Asc("D") To Asc("Z")
+                Me.cmbhomeDrive.Items.Add(Chr(intDrive) & ":")
             Next
 
             Me.txthomeDirectory1.Text = ""
@@ -144,7 +144,7 @@ Public Class dlgUpdUser
         Try
             '【変数定義】
             Dim oDe As DirectoryEntry = Nothing
-            Dim deTDAL As DirectoryEntry
+            Dim deGroup As DirectoryEntry
 
             Dim strMsg As String
             '---------------------------------------
@@ -258,12 +258,12 @@ Public Class dlgUpdUser
             ' Binds every listed group before any membership is touched. A group path that cannot
             ' be reached throws here, before any group or user attribute has been written.
             Dim strAdsPath As String
-            For Each lvi1 As ListViewItem In lvGroup.Items
-                strAdsPath = lvi1.SubItems(3).Text
+            For Each lviGroup As ListViewItem In lvGroup.Items
+                strAdsPath = lviGroup.SubItems(3).Text
 
-                deTDAL = New DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
-                deTDAL.RefreshCache()
-                deTDAL.Dispose()
+                deGroup = New DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
+                deGroup.RefreshCache()
+                deGroup.Dispose()
             Next
 
             'グループからユーザーを削除
@@ -273,23 +273,23 @@ Public Class dlgUpdUser
             ' not touched, so an exception in the add loop leaves their memberships in place.
             For Each strGROUP In oDe.Properties("memberOf")
                 If lvGroup.FindItemWithText(strGROUP, True, 0, False) IsNot Nothing Then Continue For
-                deTDAL = New DirectoryEntry("LDAP://" & strGROUP, pub_strAccount, pub_strPassword)
-                deTDAL.RefreshCache()
-                deTDAL.Properties("member").Remove(oDe.Properties("distinguishedName").Value)
-                deTDAL.CommitChanges()
-                deTDAL.Dispose()
+                deGroup = New DirectoryEntry("LDAP://" & strGROUP, pub_strAccount, pub_strPassword)
+                deGroup.RefreshCache()
+                deGroup.Properties("member").Remove(oDe.Properties("distinguishedName").Value)
+                deGroup.CommitChanges()
+                deGroup.Dispose()
             Next
 
             'グループにユーザーを追加
-            For Each lvi1 As ListViewItem In lvGroup.Items
-                strAdsPath = lvi1.SubItems(3).Text
+            For Each lviGroup As ListViewItem In lvGroup.Items
+                strAdsPath = lviGroup.SubItems(3).Text
                 If oDe.Properties("memberOf").Contains(strAdsPath) Then Continue For
 
-                deTDAL = New DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
-                deTDAL.RefreshCache()
-                deTDAL.Properties("member").Add(oDe.Properties("distinguishedName").Value)
-                deTDAL.CommitChanges()
-                deTDAL.Dispose()
+                deGroup = New DirectoryEntry("LDAP://" & strAdsPath, pub_strAccount, pub_strPassword)
+                deGroup.RefreshCache()
+                deGroup.Properties("member").Add(oDe.Properties("distinguishedName").Value)
+                deGroup.CommitChanges()
+                deGroup.Dispose()
             Next
 
             '処理結果メッセージ
@@ -331,24 +331,24 @@ Public Class dlgUpdUser
         ' Nothing means the group picker returned no selection. Each entry has four columns, and
         ' an entry whose AdsPath is already listed is skipped, so no group appears twice.
         If pub_strSelectValue IsNot Nothing Then
-            Dim strLvi1() As String
+            Dim strGroupItem() As String
             Dim blnCheck As Boolean
 
 
-            For Each iArray As String() In pub_strSelectValue
+            For Each strSelectRow As String() In pub_strSelectValue
                 blnCheck = True
 
-                For Each lvi1 As ListViewItem In lvGroup.Items
+                For Each lviGroup As ListViewItem In lvGroup.Items
                     Dim strAdsPath As String
 
-                    strAdsPath = lvi1.SubItems(3).Text
+                    strAdsPath = lviGroup.SubItems(3).Text
 
-                    If strAdsPath = iArray(3) Then blnCheck = False
+                    If strAdsPath = strSelectRow(3) Then blnCheck = False
                 Next
 
                 If blnCheck Then
-                    strLvi1 = New String() {iArray(0), iArray(1), iArray(2), iArray(3)}
-                    Me.lvGroup.Items.Add(New ListViewItem(strLvi1))
+                    strGroupItem = New String() {strSelectRow(0), strSelectRow(1), strSelectRow(2), strSelectRow(3)}
+                    Me.lvGroup.Items.Add(New ListViewItem(strGroupItem))
                 End If
             Next
 

@@ -11,7 +11,7 @@ Public Class dlgUpdUser_comp
 
 
         Dim objData As DirectoryEntry
-        Dim objData2 As DirectoryEntry
+        Dim objWinNT As DirectoryEntry
         Dim objIADsUser As ActiveDs.IADsUser
 
         ' Me.Tag must hold the ADsPath before the form is shown. This line is outside the Try, so
@@ -106,12 +106,12 @@ Public Class dlgUpdUser_comp
 
 
 
-        objData2 = New DirectoryEntry()
-        objData2.Username = pub_strAccount
-        objData2.Password = pub_strPassword
-        objData2.Path = "WinNT://" & pub_strRootDomainPath.Trim & "/" & _
+        objWinNT = New DirectoryEntry()
+        objWinNT.Username = pub_strAccount
+        objWinNT.Password = pub_strPassword
+        objWinNT.Path = "WinNT://" & pub_strRootDomainPath.Trim & "/" & _
         CStr(objData.Properties("sAMAccountName").Value).Trim & ",user"
-        objIADsUser = objData2.NativeObject
+        objIADsUser = objWinNT.NativeObject
 
         ' subGetData runs again after each update, so every box is cleared first. Without this, a
         ' flag that was removed would stay checked.

@@ -125,7 +125,7 @@ Public Class frmMain
         'アカウントコントロールを取り出す
         Dim User As IADsUser = toDe.NativeObject
 
-        Dim bUserMustChangePwdAtNextLogon As Boolean = True
+        Dim bUserCannotChangePwd As Boolean = True
 
         '変数宣言
         Dim securityDescriptor As IADsSecurityDescriptor
@@ -140,7 +140,7 @@ Public Class frmMain
             If UCase(ace.ObjectType) <> CHANGE_PASSWORD_GUID Then Continue For
             'Everyone に関わる拒否アクセス許可制御エントリ(ACE) を書き換え
             If ace.Trustee = "Everyone" Then
-                If bUserMustChangePwdAtNextLogon Then
+                If bUserCannotChangePwd Then
                     ace.AceType = 6
                 Else
                     ace.AceType = 5
@@ -149,7 +149,7 @@ Public Class frmMain
 
             'SELF に関わる許可アクセス許可制御エントリを書き換え
             If ace.Trustee = "NT AUTHORITY\SELF" Then
-                If bUserMustChangePwdAtNextLogon Then
+                If bUserCannotChangePwd Then
                     ace.AceType = 6
                 Else
                     ace.AceType = 5
@@ -296,7 +296,7 @@ Public Class frmMain
 
     End Function
 
-    Private Sub OUToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles tsmAddOu.Click
+    Private Sub tsmAddOu_Click(sender As System.Object, e As System.EventArgs) Handles tsmAddOu.Click
         Dim blnChange As Boolean
         Dim blnUpDate As Boolean
         Dim objTN As TreeNode = New TreeNode
@@ -334,7 +334,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub グループToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles tsmAddGroup.Click
+    Private Sub tsmAddGroup_Click(sender As System.Object, e As System.EventArgs) Handles tsmAddGroup.Click
         Dim blnChange As Boolean
         Dim blnUpDate As Boolean
         Dim objTN As TreeNode = Nothing
@@ -375,7 +375,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub ユーザToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles tsmAddUser.Click
+    Private Sub tsmAddUser_Click(sender As System.Object, e As System.EventArgs) Handles tsmAddUser.Click
         Dim blnChange As Boolean
         Dim blnUpDate As Boolean
         Dim objTN As TreeNode = Nothing

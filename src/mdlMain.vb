@@ -113,7 +113,7 @@ Module mdlMain
     '/// メンバー情報を取得する
     '/// </summary>
     Function AddPathAndProperties2(ByVal entry As DirectoryEntry, ByRef lvProp As ListView, Optional ByRef lvMember As ListView = Nothing, Optional ByRef lvGroup As ListView = Nothing)
-        Dim vntcellpoint As String = ""
+        Dim vntPropList As String = ""
         Dim vintcnt As Integer = 1
 
         Dim vTemp(-1) As String
@@ -126,7 +126,7 @@ Module mdlMain
             Dim name As String
             For Each name In entry.Properties.PropertyNames
                 Dim vstrValue2 As String = ""
-                vntcellpoint &= name & ": " & entry.Properties(name).Item(0).ToString & vbNewLine
+                vntPropList &= name & ": " & entry.Properties(name).Item(0).ToString & vbNewLine
 
                 vstrValue2 = entry.Properties(name).Item(0).ToString
 
@@ -181,7 +181,7 @@ Module mdlMain
             Call pub_fncLogOutPut(ex.Message, "{" & strMsgName & "}", True)
         End Try
 
-        Return vntcellpoint
+        Return vntPropList
 
     End Function
 
@@ -313,7 +313,7 @@ Module mdlMain
                             ByVal objNode As System.Windows.Forms.TreeNode, _
                             ByVal strNodeName As String, _
                             Optional ByRef objLV As System.Windows.Forms.ListView = Nothing, _
-                            Optional ByRef rioWriter As System.IO.StreamWriter = Nothing, _
+                            Optional ByRef objWriter As System.IO.StreamWriter = Nothing, _
                             Optional ByVal strFilePath As String = "", _
                             Optional ByVal blnOuOnly As Boolean = False, _
                             Optional ByVal strMe As String = "", _
@@ -328,7 +328,7 @@ Module mdlMain
         Dim vntStrLine As String = ""
         Dim vntCnt As Integer
         Dim blnChk As Boolean = True
-        Dim vntcellpoint As String = ""
+        Dim vntIndent As String = ""
 
         Dim vstrValue As String = ""
         Dim vTemp(-1) As String
@@ -336,10 +336,10 @@ Module mdlMain
 
         If Not strFilePath = "" Then
             For vntCnt = 1 To vintTabCnt
-                vntcellpoint &= vbTab
+                vntIndent &= vbTab
             Next
 
-            rioWriter.WriteLine(vntcellpoint & "「" & strNodeName & "」以下に存在するオブジェクト。")
+            objWriter.WriteLine(vntIndent & "「" & strNodeName & "」以下に存在するオブジェクト。")
 
         Else
             objNode.Nodes.Clear()
@@ -374,7 +374,7 @@ Module mdlMain
                         '出力先にファイルが指定されている場合はファイル書き込み処理
                         If Not InStr(strFilterObject, IADS_CLASS_ALL) = 0 Or Not InStr(strFilterObject, child.SchemaClassName) = 0 Then
                             vntStrLine = ""
-                            vntStrLine &= vntcellpoint
+                            vntStrLine &= vntIndent
                             vntStrLine &= vntCnt & vbTab
                             vntStrLine &= child.SchemaClassName & vbTab
                             vntStrLine &= child.Properties("Name").Value.ToString & vbTab
@@ -388,7 +388,7 @@ Module mdlMain
                             End If
 
 
-                            rioWriter.WriteLine(vntStrLine)
+                            objWriter.WriteLine(vntStrLine)
                             vntCnt += 1
                         End If
 
@@ -398,7 +398,7 @@ Module mdlMain
                                                 objNode, _
                                                 child.Properties("Name").Value.ToString, _
                                                 objLV, _
-                                                rioWriter, _
+                                                objWriter, _
                                                 strFilePath, _
                                                 False, _
                                                 False, _

@@ -65,7 +65,7 @@ Public Class AccountJobTests
     <Test>
     Public Sub J9_AddDisabledUserWhoMustChangeThePassword()
         AddUser("u8", Sub(d)
-                          d.chkPASSWD_NOTREQD.Checked = True
+                          d.chkpwdLastSet.Checked = True
                           d.chkACCOUNTDISABLE.Checked = True
                       End Sub)
         Dim made = Read("CN=u8," & TestOu)
@@ -96,8 +96,8 @@ Public Class AccountJobTests
             dialog.Tag = "LDAP://" & TestOu
             ShowAndWait(dialog)
             dialog.chkDONT_EXPIRE_PASSWORD.Checked = True
-            dialog.chkPASSWD_NOTREQD.Checked = True
-            Assert.That(dialog.chkPASSWD_NOTREQD.Checked, [Is].False)
+            dialog.chkpwdLastSet.Checked = True
+            Assert.That(dialog.chkpwdLastSet.Checked, [Is].False)
             Assert.That(answerer.Messages.Single(), Does.StartWith("[パスワードを無期限にする]が指定されました。"))
         End Using
     End Sub

@@ -11,8 +11,11 @@ Public Module TestDirectory
     Public Const Account As String = "administrator@localdomain.com"
     Public ReadOnly Password As String = If(Environment.GetEnvironmentVariable("SAMBA_DC_PASSWORD"), "Adtool#Pass1")
 
-    ''' <summary>Sets the module values that frmMain's 接続 sets.</summary>
+    ''' <summary>Sets the module values that frmMain's start (the log paths) and 接続 set.</summary>
     Public Sub LogOn()
+        Dim dir As String = IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location)
+        pub_strLogPath = dir & "\NormalLog.csv"
+        pub_strErrPath = dir & "\ErrLog.csv"
         pub_strAccount = Account
         pub_strPassword = Password
         pub_strRootAdsPath = RootDn

@@ -42,7 +42,7 @@ Public Class AccountJobTests
     End Function
 
     <Test>
-    Public Sub J9_AddUserWhoCannotChangeThePassword()
+    Public Sub AddUserWhoCannotChangeThePassword()
         Dim answerer = AddUser("u9", Sub(d)
                                          d.chkPASSWD_CANT_CHANGE.Checked = True
                                          d.chkDONT_EXPIRE_PASSWORD.Checked = True
@@ -63,7 +63,7 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J9_AddDisabledUserWhoMustChangeThePassword()
+    Public Sub AddDisabledUserWhoMustChangeThePassword()
         AddUser("u8", Sub(d)
                           d.chkpwdLastSet.Checked = True
                           d.chkACCOUNTDISABLE.Checked = True
@@ -74,14 +74,14 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J9_PasswordMismatchIsRefused()
+    Public Sub PasswordMismatchIsRefused()
         Dim answerer = AddUser("u7", Sub(d) d.txtPassConf.Text = "Other#Pass1")
         Assert.That(answerer.Messages, [Is].EqualTo({"入力されているパスワードが一致しません。"}))
         Assert.That(Exists("CN=u7," & TestOu), [Is].False)
     End Sub
 
     <Test>
-    Public Sub J9_PasswordRefusedByThePolicyLeavesNoUser()
+    Public Sub PasswordRefusedByThePolicyLeavesNoUser()
         Dim answerer = AddUser("u6", Sub(d)
                                          d.txtPass.Text = "abc"
                                          d.txtPassConf.Text = "abc"
@@ -91,7 +91,7 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J9_MustChangeCannotBeCheckedWithNeverExpires()
+    Public Sub MustChangeCannotBeCheckedWithNeverExpires()
         Using answerer As New MsgBoxAnswerer, dialog As New dlgAddUser
             dialog.Tag = "LDAP://" & TestOu
             ShowAndWait(dialog)
@@ -112,7 +112,7 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J11_EditGroupReplacesMembersAndMemberOf()
+    Public Sub EditGroupReplacesMembersAndMemberOf()
         Dim u1 As String = NewUser("u1"), u2 As String = NewUser("u2")
         Dim p1 As String = Create(TestOu, "CN=p1", "group", "sAMAccountName", TestOuName & "p1")
         Dim p2 As String = Create(TestOu, "CN=p2", "group", "sAMAccountName", TestOuName & "p2")
@@ -145,7 +145,7 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J12_EditUserWritesFieldsExpiryHomeFolderAndGroups()
+    Public Sub EditUserWritesFieldsExpiryHomeFolderAndGroups()
         Dim u As String = NewUser("u")
         Dim p As String = Create(TestOu, "CN=p", "group", "sAMAccountName", TestOuName & "p")
         Using answerer As New MsgBoxAnswerer, dialog As New dlgUpdUser
@@ -184,7 +184,7 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J12_NoExpiryIsReadAndWrittenOutsideJapanStandardTime()
+    Public Sub NoExpiryIsReadAndWrittenOutsideJapanStandardTime()
         Dim u As String = NewUser("u")
         Dim expiry = Read(u)
         expiry.Properties("accountExpires").Value = "0"
@@ -209,7 +209,7 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J15_DisableAndEnableAccount()
+    Public Sub DisableAndEnableAccount()
         Dim u As String = NewUser("u")
         Dim control As Func(Of Integer) = Function() Read(u).Properties("userAccountControl").Value
         Read(u).Invoke("setPassword", NewPassword)
@@ -225,7 +225,7 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J16_ResetPasswordAndThePropertyListShowsPwdLastSetAsADate()
+    Public Sub ResetPasswordAndThePropertyListShowsPwdLastSetAsADate()
         Dim u As String = NewUser("u")
         Dim control = Read(u)
         control.Properties("userAccountControl").Value = &H200
@@ -251,7 +251,7 @@ Public Class AccountJobTests
     End Sub
 
     <Test>
-    Public Sub J17_UnlockWithoutAKeyShowsTheLicenceMessageAndChangesNothing()
+    Public Sub UnlockWithoutAKeyShowsTheLicenceMessageAndChangesNothing()
         Dim u As String = NewUser("u")
         Dim before As Object = Read(u).Properties("uSNChanged").Value.ToString()
         Using answerer As New MsgBoxAnswerer, main As frmMain = ConnectedMain()

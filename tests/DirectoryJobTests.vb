@@ -7,7 +7,7 @@ Public Class DirectoryJobTests
     Private ReadOnly exeDir As String = IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location)
 
     <Test>
-    Public Sub J2_ConnectListsTheRootAndLocksTheFields()
+    Public Sub ConnectListsTheRootAndLocksTheFields()
         Using answerer As New MsgBoxAnswerer, main As frmMain = ConnectedMain()
             Assert.That(answerer.Messages, [Is].Empty)
             Dim root As TreeNode = main.tvObj.Nodes(0)
@@ -22,7 +22,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J2_BadPasswordIsShownAndLoggedAsAnError()
+    Public Sub BadPasswordIsShownAndLoggedAsAnError()
         Dim errLog As String = exeDir & "/ErrLog.csv"
         If IO.File.Exists(errLog) Then IO.File.Delete(errLog)
         Using answerer As New MsgBoxAnswerer, main As frmMain = ConnectedMain("wrong")
@@ -33,7 +33,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J4_SelectingANodeListsItsChildren()
+    Public Sub SelectingANodeListsItsChildren()
         Create(TestOu, "CN=g1", "group", "sAMAccountName", TestOuName & "g1")
         Using answerer As New MsgBoxAnswerer, main As frmMain = ConnectedMain()
             Dim node As TreeNode = NodeNamed(main.tvObj.Nodes(0).Nodes, TestOuName)
@@ -47,7 +47,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J5_DoubleClickOpensTheDialogOfTheClass()
+    Public Sub DoubleClickOpensTheDialogOfTheClass()
         Create(TestOu, "OU=o1", "organizationalUnit")
         Create(TestOu, "CN=g1", "group", "sAMAccountName", TestOuName & "g1")
         Create(TestOu, "CN=u1", "user", "sAMAccountName", TestOuName & "u1")
@@ -70,7 +70,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J5_DetailOfAnObjectThatIsGoneShowsTheError()
+    Public Sub DetailOfAnObjectThatIsGoneShowsTheError()
         Using answerer As New MsgBoxAnswerer, dialog As New dlgDetail
             dialog.Tag = "LDAP://CN=gone," & TestOu
             ShowAndWait(dialog)
@@ -80,7 +80,7 @@ Public Class DirectoryJobTests
 
     <TestCase(True, "ALL")>
     <TestCase(False, "group")>
-    Public Sub J6_ExportWritesALineForEachObjectOfTheChosenClasses(ByVal all As Boolean, ByVal wanted As String)
+    Public Sub ExportWritesALineForEachObjectOfTheChosenClasses(ByVal all As Boolean, ByVal wanted As String)
         Dim subOu As String = Create(TestOu, "OU=sub", "organizationalUnit", "description", "below")
         Create(subOu, "CN=g2", "group", "sAMAccountName", TestOuName & "g2")
         Dim group As String = Create(TestOu, "CN=g1", "group", "sAMAccountName", TestOuName & "g1", "description", "first")
@@ -115,7 +115,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J6_ExportOfAnObjectThatIsGoneShowsOnlyTheError()
+    Public Sub ExportOfAnObjectThatIsGoneShowsOnlyTheError()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), TestOuName & ".csv")
         Using answerer As New MsgBoxAnswerer, export As New dlgOutPut
             answerer.OnDialog = Sub(f) ChooseFile(f, file)
@@ -144,7 +144,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J7_AddOuCreatesItWithItsAttributes()
+    Public Sub AddOuCreatesItWithItsAttributes()
         Using answerer As New MsgBoxAnswerer, dialog As New dlgAddOu
             dialog.Tag = "LDAP://" & TestOu
             ShowAndWait(dialog)
@@ -162,7 +162,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J7_AddOuIsRefusedUnderAContainerOrAnObjectThatIsGone()
+    Public Sub AddOuIsRefusedUnderAContainerOrAnObjectThatIsGone()
         Dim gone As String = Create(TestOu, "OU=gone", "organizationalUnit")
         Using answerer As New MsgBoxAnswerer, main As frmMain = ConnectedMain()
             main.tvObj.SelectedNode = NodeNamed(main.tvObj.Nodes(0).Nodes, "Computers")
@@ -181,7 +181,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J8_AddGroupWritesTheGroupTypeAndRefusesSecurityUniversal()
+    Public Sub AddGroupWritesTheGroupTypeAndRefusesSecurityUniversal()
         Using answerer As New MsgBoxAnswerer, dialog As New dlgAddGroup
             dialog.Tag = "LDAP://" & TestOu
             ShowAndWait(dialog)
@@ -202,7 +202,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J10_EditOuWritesValuesAndClearsEmptyBoxes()
+    Public Sub EditOuWritesValuesAndClearsEmptyBoxes()
         Dim ou As String = Create(TestOu, "OU=e1", "organizationalUnit", "description", "old", "st", "Kanagawa")
         Using answerer As New MsgBoxAnswerer, dialog As New dlgUpdOu
             dialog.Tag = "LDAP://" & ou
@@ -220,7 +220,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J13_MoveThroughTheOuTree()
+    Public Sub MoveThroughTheOuTree()
         Dim target As String = Create(TestOu, "OU=to", "organizationalUnit")
         Dim moving As String = Create(TestOu, "OU=mv", "organizationalUnit")
         Create(moving, "CN=inside", "group", "sAMAccountName", TestOuName & "in")
@@ -238,7 +238,7 @@ Public Class DirectoryJobTests
     End Sub
 
     <Test>
-    Public Sub J14_DeleteWithoutAKeyShowsTheLicenceMessageAndDeletesNothing()
+    Public Sub DeleteWithoutAKeyShowsTheLicenceMessageAndDeletesNothing()
         Using answerer As New MsgBoxAnswerer, main As frmMain = ConnectedMain()
             main.tvObj.SelectedNode = NodeNamed(main.tvObj.Nodes(0).Nodes, TestOuName)
             OpenMenuOn(main, main.tvObj)

@@ -5,7 +5,7 @@ Public Class StartTests
 
 
     <Test>
-    Public Sub J1_LoadReadsTheValuesConnectWrote()
+    Public Sub LoadReadsTheValuesConnectWrote()
         ConnectedMain().Dispose()
 
         Using main As New frmMain
@@ -20,7 +20,7 @@ Public Class StartTests
     <TestCase("txtDomain", "ドメイン名を入力してください。")>
     <TestCase("txtAccount", "アカウントを入力してください。")>
     <TestCase("txtPassword", "パスワードを入力してください。")>
-    Public Sub J2_EmptyFieldGivesItsMessage(ByVal field As String, ByVal message As String)
+    Public Sub EmptyFieldGivesItsMessage(ByVal field As String, ByVal message As String)
         Using main As New frmMain, answerer As New MsgBoxAnswerer
             main.Show()
             main.txtDomain.Text = "localdomain.com"

@@ -4,7 +4,7 @@ Imports ADTOOL_PRO
 Public Class VersionTests
 
     <Test>
-    Public Sub J18_WrongKeyIsStoredAndStillRefused()
+    Public Sub WrongKeyIsStoredAndStillRefused()
         Dim iniPath As String = IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location) & "\data.ini"
         Using answerer As New MsgBoxAnswerer, dialog As New dlgVersion
             ShowAndWait(dialog)

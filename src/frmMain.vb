@@ -648,10 +648,10 @@ Public Class frmMain
         Dim strAdsPath As String
         strAdsPath = fncCheckClick(blnChange, blnUpDate, objTN)
         If strAdsPath <> "" Then
-            Dim objDelTN As TreeNode
-            objDelTN = tvObj.SelectedNode
-            If (objDelTN IsNot Nothing) And InStr(strOpenCtr, "TreeView") <> 0 Then
-                If objDelTN.Parent Is Nothing Then
+            Dim objMoveTN As TreeNode
+            objMoveTN = tvObj.SelectedNode
+            If (objMoveTN IsNot Nothing) And InStr(strOpenCtr, "TreeView") <> 0 Then
+                If objMoveTN.Parent Is Nothing Then
                     MsgBox("選択されたオブジェクトの移動は行えません。", MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If

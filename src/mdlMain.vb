@@ -125,10 +125,10 @@ Module mdlMain
             '追加情報設定
             Dim name As String
             For Each name In entry.Properties.PropertyNames
-                Dim vstrValue2 As String = ""
+                Dim vstrValue As String = ""
                 vntPropList &= name & ": " & entry.Properties(name).Item(0).ToString & vbNewLine
 
-                vstrValue2 = entry.Properties(name).Item(0).ToString
+                vstrValue = entry.Properties(name).Item(0).ToString
 
 
                 If entry.Properties(name).Item(0).ToString = "System.__ComObject" Then
@@ -137,7 +137,7 @@ Module mdlMain
                         Dim largeInt As ActiveDs.IADsLargeInteger = entry.Properties(name).Item(0)
                         Dim time As Long = CLng(largeInt.HighPart) << 32 Or (largeInt.LowPart And &HFFFFFFFFL)
                         ' FromFileTimeはUTCの値を引数に持つ
-                        vstrValue2 = DateTime.FromFileTime(time)
+                        vstrValue = DateTime.FromFileTime(time)
 
                     Catch ex As Exception
                         Try
@@ -145,7 +145,7 @@ Module mdlMain
 
                             ft = ft.AddDays(-1)
 
-                            vstrValue2 = ft
+                            vstrValue = ft
                         Catch ex2 As Exception
 
 
@@ -154,7 +154,7 @@ Module mdlMain
                     End Try
                 End If
 
-                vTemp = New String() {CStr(vintcnt), name, vstrValue2}
+                vTemp = New String() {CStr(vintcnt), name, vstrValue}
                 lvProp.Items.Add(New ListViewItem(vTemp))
                 vintcnt += 1
 
